@@ -194,7 +194,11 @@ INSERT INTO "Lookup" ("TypeCode", "Code", "Description", "Information", "SortOrd
 	('BOUNDARYTYPE', 'CRADLETOGATE', 'Cradle-to-gate', 'From the forest to the mill gate', 1),
 	('BOUNDARYTYPE', 'CRADLETOGRAVE', 'Cradle-to-grave', 'From the forest to the end of the products'' life', 2),
 	('CALCTYPE', 'HALFLIFE', 'First-order decay from product half-lives', NULL, 1),
-	('CALCTYPE', 'FRACTION100', 'Fraction remaining in use after 100 years', NULL, 2);
+	('CALCTYPE', 'FRACTION100', 'Fraction remaining in use after 100 years', NULL, 2),
+	('EMISSIONTYPE', 'DIRECT', 'Direct', 'Emissions from sources owned or controlled by the company', 1),
+	('EMISSIONTYPE', 'INDIRECT', 'Indirect', 'Emissions from sources owned or controlled by another company', 2),
+	('YESNO', 'YES', 'Yes', NULL, 1),
+	('YESNO', 'NO', 'No', NULL, 2);
 
 INSERT INTO "History" ("Version", "ReleaseDate", "Description") VALUES
 	('1.0.0', '2010-06-01', 'First release: land-based carbon, carbon in products and manufacturing emissions.'),
