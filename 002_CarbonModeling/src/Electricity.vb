@@ -194,7 +194,7 @@ Public Class Electricity
         explanationForm.ShowDialog(Me)
         ' The row is saved only when the dialog was not cancelled.
         If Not explanationForm.Cancel Then
-            ElectricitySteamGrid.Rows(clickedCell.RowIndex).Cells("Explanation").Value = explanationForm.ReturnValue
+            ElectricitySteamGrid.Rows(clickedCell.RowIndex).Cells("Explanation").Value = explanationForm.Explanation
             SaveRow(clickedCell.RowIndex)
         End If
 

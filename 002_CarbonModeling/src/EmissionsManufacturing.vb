@@ -152,7 +152,7 @@ Public Class EmissionsManufacturing
         End Try
     End Sub
 
-    Private Sub BiomassLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub BiomassLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BiomassLabel.LinkClicked
         Dim biomassMessage As New BiomassPopup()
         Try
             Me.Cursor = Cursors.WaitCursor

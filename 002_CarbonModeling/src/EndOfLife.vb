@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports DataFacade.FDBDataSet
 Imports Telerik.WinControls.UI
 
 Public Class EndOfLife

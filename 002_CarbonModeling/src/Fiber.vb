@@ -29,10 +29,11 @@ Public Class Fiber
     End Set
   End Property
 
-  Public Sub New()
+  Public Sub New(ByVal FiberData As DataTable)
 
     ' This call is required by the designer.
     InitializeComponent()
+    _FiberData = FiberData
 
     ' Add any initialization after the InitializeComponent() call.
     LoadFields()

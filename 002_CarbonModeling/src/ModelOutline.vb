@@ -492,6 +492,14 @@ Public Class ModelOutline
 
     End Sub
 
+    Private Sub DataLoaderItem_Click(sender As Object, e As EventArgs) Handles DataLoaderItem.Click
+        Try
+            DataLoader.ShowDialog()
+        Catch ex As Exception
+            handleError(ex, "DataLoaderItem_Click")
+        End Try
+    End Sub
+
     Private Sub ModelOutline_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Try
             ResizeApplication()

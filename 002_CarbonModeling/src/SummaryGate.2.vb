@@ -100,9 +100,9 @@ Partial Public Class SummaryGate
 
 
     ''' <summary>
-    ''' Callers through SummaryInterface reach the same RefreshCalcs as this control.
+    ''' Runs the same RefreshCalcs as this control.
     ''' </summary>
-    Public Sub RefreshCalcs1() Implements SummaryInterface.RefreshCalcs
+    Public Sub RefreshCalcs1()
         RefreshCalcs()
     End Sub
 

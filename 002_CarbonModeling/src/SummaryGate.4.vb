@@ -21,7 +21,7 @@ Partial Public Class SummaryGate
             '************************************************************************
             '* Main Document (0. Introduction)
             '***************************************************************************
-            ds = DataFacade._DataFacade.GetReportData(Utility.ModelID)
+            ds = _DataFacade.GetReportData(Utility.ModelID)
             ' This requires GetReportData to return at least one table with at least one row.
             ' The 0.0 index is narrowed to row 0. The version text joins the assembly's Major,
             ' Minor, Build and Revision parts with dots.
@@ -94,7 +94,7 @@ Partial Public Class SummaryGate
             End If
             Dim FuelTotal As Decimal = 0
             'Get Fuels total from the other totals table
-            Dim ghgdt As DataTable = DataFacade._DataFacade.GetOtherTotal(Utility.ModelID)
+            Dim ghgdt As DataTable = _DataFacade.GetOtherTotal(Utility.ModelID)
             ' AndAlso skips the Select when the table is empty. If rows exist, though, one of
             ' them must have Description 'Fuels', or the (0) index throws.
             If ghgdt.Rows.Count > 0 AndAlso Not IsDBNull(ghgdt.Select("Description ='Fuels'")(0)("UpTotal")) Then

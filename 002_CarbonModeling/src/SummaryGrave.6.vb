@@ -384,9 +384,9 @@ Partial Public Class SummaryGrave
     End Property
 
     ''' <summary>
-    ''' This forwards the interface call to the class's own RefreshCalcs.
+    ''' Runs the class's own RefreshCalcs.
     ''' </summary>
-    Public Sub RefreshCalcs1() Implements SummaryInterface.RefreshCalcs
+    Public Sub RefreshCalcs1()
         RefreshCalcs()
     End Sub
 End Class

@@ -1,0 +1,256 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports System.Text
+Imports System.Windows.Forms
+Imports CarbonModeling
+
+''' <summary>
+''' The Summary and Uncertainty screens of a model with known element figures, through the screens' own code as
+''' the program runs it (the menu handlers included, their message boxes answered).
+''' </summary>
+<Collection("Summary screens")>
+Public Class SummaryTests
+
+	Private ReadOnly _DataFacade As New DataFacade.DataFacade
+
+	''' <summary>
+	''' A model as the program makes one (uncertainty rows included), with typed-in manufacturing sources (direct
+	''' 1000, indirect 300), 100 tonnes from purchased electricity, 100 direct tonnes of transportation and 40
+	''' tonnes of other avoided emissions.
+	''' </summary>
+	Friend Shared Function NewModelWithFigures(ByVal facade As DataFacade.DataFacade, ByVal name As String, ByVal boundaryCode As String) As Guid
+		Dim model As Guid = facade.NewModel(name)
+		facade.Uncertainty_AddDefaults(model)
+		facade.Model_Update(model, Short.MinValue, Guid.Empty, LookupID(facade, "BOUNDARYTYPE", boundaryCode), 25, 298, "Tester")
+		facade.Emission_Save(model, "Boiler", LookupID(facade, "EMISSIONTYPE", "DIRECT"), Guid.NewGuid, 1000, 20)
+		facade.Emission_Save(model, "Dryer", LookupID(facade, "EMISSIONTYPE", "INDIRECT"), Guid.NewGuid, 300, 0)
+		facade.InsertElectricityEmission(model, LookupID(facade, "POWERTYPE", "ELECTRICITY"),
+			CType(facade.GetElectricityEmissionFactors().Rows(0)("CountryID"), Guid), 500, 200, "Grid", Guid.Empty, "Grid power")
+		facade.SaveTransportationData(model, "Logs", LookupID(facade, "FREIGHTTYPE", "WOOD"),
+			CType(facade.GetTransportationType().Rows(0)("TransportationLookupID"), Guid), 1000, 500, LookupID(facade, "EMISSIONTYPE", "DIRECT"), 0.2D)
+		facade.AvoidedAdditional_Save(Guid.Empty, model, "Heat sold", LookupID(facade, "EMISSIONTYPE", "INDIRECT"), 40, "Metered")
+		Utility.ModelID = model
+		Utility.ModelName = name
+		Return model
+	End Function
+
+	Friend Shared Function LookupID(ByVal facade As DataFacade.DataFacade, ByVal typeCode As String, ByVal code As String) As Guid
+		Return CType(facade.GetLookups(False, typeCode, code).Rows(0)("LookupID"), Guid)
+	End Function
+
+	Private Shared Function Figure(ByVal summary As Object, ByVal label As String) As String
+		Return Screen.Part(Of Label)(summary, label).Text
+	End Function
+
+	''' <summary>
+	''' Each element's total, the emission totals and the scopes of a cradle-to-grave summary follow the element
+	''' figures: other raw materials/fuels as its own screen totals it, scope 2 the owned electricity, scope 3 the rest.
+	''' </summary>
+	<Fact>
+	Public Sub SummaryShowsEachElementTotalAndTheScopes()
+		Dim model As Guid = NewModelWithFigures(_DataFacade, "Summary figures", "CRADLETOGRAVE")
+		Try
+			Dim summary As New SummaryGrave
+			summary.RefreshCalcs()
+			Dim other As Decimal = Decimal.Round(CDec(_DataFacade.GetOtherTotal(model).Select("Description = 'Total'")(0)("UpTotal")), 0)
+			Assert.True(other > 0)
+			Dim labels As SummaryInterface = summary
+			Assert.Equal("1300", labels.ManTotalLabel.Text)
+			Assert.Equal("1000", Figure(summary, "ManDirectLabel"))
+			Assert.Equal(other.ToString, labels.OtherTotalLabel.Text)
+			Assert.Equal("100", labels.ElectricityTotalLabel.Text)
+			Assert.Equal("100", labels.TransTotalLabel.Text)
+			Assert.Equal("0", labels.ProdUseTotalLabel.Text)
+			Assert.Equal((1500 + other).ToString, Figure(summary, "EmissionTotalLabel"))
+			Assert.Equal("1100", Figure(summary, "EmissionDirectLabel"))
+			Assert.Equal((400 + other).ToString, Figure(summary, "EmissionIndirectLabel"))
+			Assert.Equal("1100", Figure(summary, "ScopeOneLabel"))
+			Assert.Equal("100", Figure(summary, "ScopeTwoLabel"))
+			Assert.Equal((300 + other).ToString, Figure(summary, "ScopeThreeLabel"))
+			Assert.Equal("20", Figure(summary, "BiomassTotalLabel"))
+			Assert.Equal("40", labels.AvoidedTotalLabel.Text)
+			Assert.Equal("40", Figure(summary, "AvoidedIndirectLabel"))
+		Finally
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	''' <summary>
+	''' A Notes Missing marker shows until that element's note is saved through the notes screen; the report's
+	''' check passes only once every note, the wood percentage and the description are in.
+	''' </summary>
+	<Fact>
+	Public Sub MissingMarkersGoOnceNotesAndWoodPercentageAreSaved()
+		Dim model As Guid = NewModelWithFigures(_DataFacade, "Summary notes", "CRADLETOGATE")
+		Try
+			Dim summary As New SummaryGate
+			summary.RefreshCalcs()
+			Assert.True(Screen.Part(Of Label)(summary, "NotesLabel1").Visible)
+			Assert.True(Screen.Part(Of Label)(summary, "WoodMissingLabel").Visible)
+
+			Dim notes As New Notes(Utility.Elements.LandBasedCarbon)
+			Assert.Equal("Land Based Carbon Notes", notes.Text)
+			Screen.Part(Of RichTextBox)(notes, "NoteTextBox").Text = "Areas from the forest inventory."
+			Screen.Run(notes, "SaveButton_Click", notes, EventArgs.Empty)
+			summary.RefreshCalcs()
+			Assert.False(Screen.Part(Of Label)(summary, "NotesLabel1").Visible)
+			Assert.True(Screen.Part(Of Label)(summary, "NotesLabel2").Visible)
+			Assert.False(CBool(Screen.Run(summary, "AllNotesEntered")))
+
+			For Each element As Utility.Elements In {Utility.Elements.InProducts, Utility.Elements.Manufacturing, Utility.Elements.Fiber,
+					Utility.Elements.Other, Utility.Elements.Electricity, Utility.Elements.Transportation, Utility.Elements.ProductUse,
+					Utility.Elements.EndOfLife, Utility.Elements.Avoided, Utility.Elements.Uncertainty}
+				_DataFacade.Notes_Save(model, element.ToString, "Note on " & element.ToString)
+			Next
+			summary.RefreshCalcs()
+			Assert.False(Screen.Part(Of Label)(summary, "NotesLabel11").Visible)
+			' Every note is in, but the wood percentage is not.
+			Assert.False(CBool(Screen.Run(summary, "AllNotesEntered")))
+
+			_DataFacade.Model_Update(model, 75, Guid.Empty, Guid.Empty, Decimal.MinValue, Decimal.MinValue, "", "Described")
+			summary.RefreshCalcs()
+			Assert.Equal("75", Figure(summary, "WoodPercentLabel"))
+			Assert.False(Screen.Part(Of Label)(summary, "WoodMissingLabel").Visible)
+			Assert.False(Screen.Part(Of Label)(summary, "ModelDescriptionLabel").Visible)
+			Assert.True(CBool(Screen.Run(summary, "AllNotesEntered")))
+		Finally
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Each uncertainty row's mid-range is its element's summary total and its range the mid-range times the
+	''' selected multipliers; a multiplier changed in the grid recomputes the row and is saved.
+	''' </summary>
+	<Fact>
+	Public Sub UncertaintyRangeIsMidRangeTimesSelectedMultipliers()
+		Dim model As Guid = NewModelWithFigures(_DataFacade, "Uncertainty", "CRADLETOGRAVE")
+		Try
+			Dim summary As New SummaryGrave
+			Dim screenOf As New Uncertainty(summary)
+			Dim rows As DataTable = screenOf.UncertaintyData
+			Assert.Equal(10, rows.Rows.Count)
+			Dim manufacturing As DataRow = rows.Rows(2)
+			Assert.Equal("Emissions associated with manufacturing", manufacturing("Element"))
+			Assert.Equal(1300D, CDec(manufacturing("MidRangeEstimate")))
+			Assert.Equal(1040D, CDec(manufacturing("EstRangeMin")))
+			Assert.Equal(1560D, CDec(manufacturing("EstRangeMax")))
+			Assert.Equal(100D, CDec(rows.Rows(5)("MidRangeEstimate")))
+			Assert.Equal(0D, CDec(rows.Rows(0)("MidRangeEstimate")))
+			Assert.Equal(40D, CDec(rows.Rows(9)("MidRangeEstimate")))
+
+			manufacturing("UserMin") = 0.5D
+			manufacturing("UserMax") = 2D
+			Screen.Run(screenOf, "UncertaintyGrid_CellEndEdit", Screen.Part(Of Object)(screenOf, "UncertaintyGrid"),
+				New Telerik.WinControls.UI.GridViewCellEventArgs(Nothing, Nothing, 2, 3))
+			Assert.Equal(650D, CDec(manufacturing("EstRangeMin")))
+			Assert.Equal(2600D, CDec(manufacturing("EstRangeMax")))
+			Dim saved As DataRow = _DataFacade.GetUncertaintyData(model).Rows(2)
+			Assert.Equal(0.5D, CDec(saved("UserMin")))
+			Assert.Equal(2D, CDec(saved("UserMax")))
+		Finally
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Upload asks first: No sends nothing; Yes sends the model file to UploadURL under the model's name and, on
+	''' the server's empty answer, says the data was sent.
+	''' </summary>
+	<Fact>
+	Public Sub UploadAsksThenSendsTheModelFile()
+		Dim model As Guid = NewModelWithFigures(_DataFacade, "Upload test", "CRADLETOGATE")
+		Dim listener As New HttpListener
+		listener.Prefixes.Add(System.Configuration.ConfigurationManager.AppSettings("UploadURL"))
+		listener.Start()
+		Try
+			Dim summary As New SummaryGate
+			Dim received As New List(Of String)
+			Dim serve = Sub()
+				Dim context As HttpListenerContext = listener.GetContext()
+				Using reader As New StreamReader(context.Request.InputStream, Encoding.UTF8)
+					received.Add(context.Request.HttpMethod & " " & context.Request.Url.AbsolutePath & " " & reader.ReadToEnd())
+				End Using
+				context.Response.ContentLength64 = 0
+				context.Response.Close()
+			End Sub
+			Dim server As IAsyncResult = serve.BeginInvoke(Nothing, Nothing)
+
+			Dim messages As List(Of String) = Screen.Answering(DialogResult.No,
+				Sub() Screen.Run(summary, "UploadDataToFICATWebsiteToolStripMenuItem_Click", summary, EventArgs.Empty))
+			Assert.Equal({"Upload Data?: Do you wish to upload your data to our secure server?"}, messages)
+			Assert.Empty(received)
+
+			messages = Screen.Answering(DialogResult.Yes,
+				Sub() Screen.Run(summary, "UploadDataToFICATWebsiteToolStripMenuItem_Click", summary, EventArgs.Empty))
+			serve.EndInvoke(server)
+			Assert.Equal(2, messages.Count)
+			Assert.Equal("Data Sent: Your data has been sent to our secure server.", messages(1))
+			Assert.Single(received)
+			Assert.StartsWith("POST /Upload_test.fps ", received(0))
+			Assert.Contains("Upload test", received(0))
+			Assert.Contains(model.ToString, received(0))
+		Finally
+			listener.Close()
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+End Class
+
+''' <summary>
+''' Reaches the screens' controls and handlers as the program's own code does, and answers their message boxes.
+''' </summary>
+Friend Module Screen
+
+	Private Const AnyMember As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+	''' <summary>A control or field of a screen, by name.</summary>
+	Public Function Part(Of T)(ByVal owner As Object, ByVal name As String) As T
+		Dim prop As PropertyInfo = owner.GetType().GetProperty(name, AnyMember)
+		If prop IsNot Nothing Then Return CType(prop.GetValue(owner, Nothing), T)
+		Return CType(owner.GetType().GetField(name, AnyMember).GetValue(owner), T)
+	End Function
+
+	Public Sub SetPart(ByVal owner As Object, ByVal name As String, ByVal value As Object)
+		owner.GetType().GetField(name, AnyMember).SetValue(owner, value)
+	End Sub
+
+	''' <summary>Runs a method of a screen (a menu handler, say), as its event would.</summary>
+	Public Function Run(ByVal owner As Object, ByVal name As String, ByVal ParamArray args As Object()) As Object
+		Try
+			Return owner.GetType().GetMethod(name, AnyMember).Invoke(owner, args)
+		Catch ex As TargetInvocationException
+			Throw ex.InnerException
+		End Try
+	End Function
+
+	''' <summary>
+	''' Runs the action, answering each message box it shows and closing each other dialog; returns "caption: text"
+	''' of each message box and the title of each other dialog, in order.
+	''' </summary>
+	Public Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
+		Dim messages As New List(Of String)
+		Dim answered As New HashSet(Of Form)
+		Using timer As New Timer With {.Interval = 50}
+			AddHandler timer.Tick,
+				Sub()
+					For Each shown As Form In Application.OpenForms.Cast(Of Form)().ToList()
+						Dim text As FieldInfo = shown.GetType().GetField("msgbox_text", AnyMember)
+						If text IsNot Nothing AndAlso answered.Add(shown) Then
+							messages.Add(shown.Text & ": " & CStr(text.GetValue(shown)))
+							shown.DialogResult = answer
+						ElseIf shown.Modal AndAlso answered.Add(shown) Then
+							messages.Add(shown.Text)
+							shown.DialogResult = DialogResult.Cancel
+						End If
+					Next
+				End Sub
+			timer.Start()
+			action()
+		End Using
+		Return messages
+	End Function
+
+End Module
