@@ -98,6 +98,7 @@ Partial Class Avoided
         Me.SplitContainer3.Panel2.SuspendLayout()
         Me.SplitContainer3.SuspendLayout()
         Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
         Me.SplitContainer1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -178,8 +179,8 @@ Partial Class Avoided
         Me.SplitContainer2.Name = "SplitContainer2"
         Me.SplitContainer2.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.SplitContainer2.Panel1.Controls.Add(Me.RecycledGrid)
-        Me.SplitContainer2.Panel2.Controls.Add(Me.Label6)
         Me.SplitContainer2.Panel2.Controls.Add(Me.RecyclingSummaryGrid)
+        Me.SplitContainer2.Panel2.Controls.Add(Me.Label6)
         Me.SplitContainer2.Size = New System.Drawing.Size(790, 500)
         Me.SplitContainer2.SplitterDistance = 330
         Me.SplitContainer2.TabIndex = 0
@@ -232,6 +233,7 @@ Partial Class Avoided
         Me.RecycledGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn3)
         Me.RecycledGrid.MasterGridViewTemplate.Columns.Add(GridViewCommandColumn1)
         Me.RecycledGrid.MasterGridViewTemplate.Columns.Add(GridViewTextBoxColumn2)
+        Me.RecycledGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.RecycledGrid.Name = "RecycledGrid"
         Me.RecycledGrid.ShowGroupPanel = False
         Me.RecycledGrid.Size = New System.Drawing.Size(785, 330)
@@ -243,6 +245,7 @@ Partial Class Avoided
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.Location = New System.Drawing.Point(3, 3)
+        Me.Label6.Dock = System.Windows.Forms.DockStyle.Top
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Recycling Summary"
         '
@@ -251,6 +254,7 @@ Partial Class Avoided
         Me.RecyclingSummaryGrid.Location = New System.Drawing.Point(0, 20)
         Me.RecyclingSummaryGrid.MasterGridViewTemplate.AllowAddNewRow = False
         Me.RecyclingSummaryGrid.MasterGridViewTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
+        Me.RecyclingSummaryGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.RecyclingSummaryGrid.Name = "RecyclingSummaryGrid"
         Me.RecyclingSummaryGrid.MasterGridViewTemplate.AllowEditRow = False
         Me.RecyclingSummaryGrid.ShowGroupPanel = False
@@ -272,8 +276,8 @@ Partial Class Avoided
         Me.SplitContainer3.Name = "SplitContainer3"
         Me.SplitContainer3.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.SplitContainer3.Panel1.Controls.Add(Me.CombustionGrid)
-        Me.SplitContainer3.Panel2.Controls.Add(Me.Label3)
         Me.SplitContainer3.Panel2.Controls.Add(Me.CombustionSummaryGrid)
+        Me.SplitContainer3.Panel2.Controls.Add(Me.Label3)
         Me.SplitContainer3.Size = New System.Drawing.Size(790, 500)
         Me.SplitContainer3.SplitterDistance = 330
         Me.SplitContainer3.TabIndex = 0
@@ -334,6 +338,7 @@ Partial Class Avoided
         Me.CombustionGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn6)
         Me.CombustionGrid.MasterGridViewTemplate.Columns.Add(GridViewCommandColumn2)
         Me.CombustionGrid.MasterGridViewTemplate.Columns.Add(GridViewTextBoxColumn4)
+        Me.CombustionGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CombustionGrid.Name = "CombustionGrid"
         Me.CombustionGrid.ShowGroupPanel = False
         Me.CombustionGrid.Size = New System.Drawing.Size(785, 325)
@@ -345,6 +350,7 @@ Partial Class Avoided
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(3, 3)
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Top
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Combustion Summary"
         '
@@ -353,6 +359,7 @@ Partial Class Avoided
         Me.CombustionSummaryGrid.Location = New System.Drawing.Point(0, 20)
         Me.CombustionSummaryGrid.MasterGridViewTemplate.AllowAddNewRow = False
         Me.CombustionSummaryGrid.MasterGridViewTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
+        Me.CombustionSummaryGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CombustionSummaryGrid.Name = "CombustionSummaryGrid"
         Me.CombustionSummaryGrid.MasterGridViewTemplate.AllowEditRow = False
         Me.CombustionSummaryGrid.ShowGroupPanel = False
@@ -389,13 +396,14 @@ Partial Class Avoided
         Me.SplitContainer1.Location = New System.Drawing.Point(3, 22)
         Me.SplitContainer1.Name = "SplitContainer1"
         Me.SplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel2
         Me.SplitContainer1.Panel1.Controls.Add(Me.ExportsGrid)
         Me.SplitContainer1.Panel1.Controls.Add(Me.RadLabel1)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.Label1)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.TotalLabel)
-        Me.SplitContainer1.Panel1.Controls.Add(Me.TotalLabel1)
-        Me.SplitContainer1.Panel2Collapsed = True
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label1)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.TotalLabel)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.TotalLabel1)
         Me.SplitContainer1.Size = New System.Drawing.Size(790, 500)
+        Me.SplitContainer1.SplitterDistance = 465
         Me.SplitContainer1.TabIndex = 1
         '
         'ExportsGrid
@@ -455,6 +463,7 @@ Partial Class Avoided
         Me.ExportsGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn9)
         Me.ExportsGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn10)
         Me.ExportsGrid.MasterGridViewTemplate.Columns.Add(GridViewTextBoxColumn5)
+        Me.ExportsGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ExportsGrid.Name = "ExportsGrid"
         Me.ExportsGrid.ShowGroupPanel = False
         Me.ExportsGrid.Size = New System.Drawing.Size(785, 440)
@@ -465,32 +474,30 @@ Partial Class Avoided
         '
         Me.RadLabel1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.RadLabel1.Location = New System.Drawing.Point(3, 2)
+        Me.RadLabel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.RadLabel1.Name = "RadLabel1"
         Me.RadLabel1.Size = New System.Drawing.Size(300, 15)
         Me.RadLabel1.Text = "Exported electricity and steam"
         '
         'Label1
         '
-        Me.Label1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(3, 475)
+        Me.Label1.Location = New System.Drawing.Point(3, 8)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = "Total avoided emissions:"
         '
         'TotalLabel
         '
-        Me.TotalLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.TotalLabel.AutoSize = True
-        Me.TotalLabel.Location = New System.Drawing.Point(170, 475)
+        Me.TotalLabel.Location = New System.Drawing.Point(170, 8)
         Me.TotalLabel.Name = "TotalLabel"
         Me.TotalLabel.Text = "0"
         '
         'TotalLabel1
         '
-        Me.TotalLabel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.TotalLabel1.AutoSize = True
-        Me.TotalLabel1.Location = New System.Drawing.Point(290, 475)
+        Me.TotalLabel1.Location = New System.Drawing.Point(290, 8)
         Me.TotalLabel1.Name = "TotalLabel1"
         Me.TotalLabel1.Text = "tonnes CO2/yr"
         '
@@ -594,7 +601,8 @@ Partial Class Avoided
         Me.SplitContainer3.Panel2.PerformLayout()
         Me.SplitContainer3.ResumeLayout(False)
         Me.SplitContainer1.Panel1.ResumeLayout(False)
-        Me.SplitContainer1.Panel1.PerformLayout()
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.PerformLayout()
         Me.SplitContainer1.ResumeLayout(False)
         Me.RadTabStrip1.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -593,7 +593,7 @@ Public Class Avoided
         End Select
     End Sub
 
-    Private Sub RecyclingGrid_DataBindingComplete(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.GridViewBindingCompleteEventArgs)
+    Private Sub RecyclingGrid_DataBindingComplete(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.GridViewBindingCompleteEventArgs) Handles CombustionGrid.DataBindingComplete
         Dim rgvRadGrid As RadGridView
 
         rgvRadGrid = CType(sender, RadGridView)

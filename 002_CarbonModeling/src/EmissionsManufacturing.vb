@@ -288,6 +288,14 @@ Public Class EmissionsManufacturing
     End Sub
 
     ''' <summary>
+    ''' The grids of a tab that was hidden when the control was sized are laid out again when the
+    ''' tab is shown.
+    ''' </summary>
+    Private Sub TabItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabItem1.Click, TabItem2.Click
+        ResizeControl()
+    End Sub
+
+    ''' <summary>
     ''' Every change to the client size lays the grids and menus out again.
     ''' </summary>
     Private Sub EmissionsManufacturing_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ClientSizeChanged

@@ -367,6 +367,7 @@ Partial Class ProductsDetailGate
         '
         Me.SummaryGrid.Location = New System.Drawing.Point(8, 18)
         Me.SummaryGrid.Name = "SummaryGrid"
+        Me.SummaryGrid.MasterGridViewTemplate.AllowAddNewRow = False
         Me.SummaryGrid.MasterGridViewTemplate.AllowEditRow = False
         Me.SummaryGrid.Size = New System.Drawing.Size(340, 280)
         Me.SummaryGrid.TabStop = False

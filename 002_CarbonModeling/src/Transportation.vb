@@ -148,7 +148,7 @@ Public Class Transportation
             End If
         Next
 
-        Me.TotalsGrid.DataSource = _DataFacade.GetTransportationTotal(ModelID)
+        LoadTotals()
 
     End Sub
 
@@ -197,6 +197,22 @@ Public Class Transportation
 
     Private Sub LoadGrids()
 
+        LoadTotals()
+
+        'Check if grid causes the EndEdit method to be triggered before starting the edit so as to avoid a stack overflow
+        If TransportationGrid.IsInEditMode Then
+            TransportationGrid.EndEdit()
+        End If
+
+        TransportationGrid.DataSource = _DataFacade.GetTransportationData(ModelID)
+
+    End Sub
+
+    ''' <summary>
+    ''' The totals with the text column that shows N/A for final products in a cradle-to-gate model.
+    ''' </summary>
+    Private Sub LoadTotals()
+
         With TotalsGrid
 
             Dim _TotalsData As DataTable = _DataFacade.GetTransportationTotal(ModelID)
@@ -231,13 +247,6 @@ Public Class Transportation
             End If
 
         End With
-
-        'Check if grid causes the EndEdit method to be triggered before starting the edit so as to avoid a stack overflow
-        If TransportationGrid.IsInEditMode Then
-            TransportationGrid.EndEdit()
-        End If
-
-        TransportationGrid.DataSource = _DataFacade.GetTransportationData(ModelID)
 
     End Sub
 

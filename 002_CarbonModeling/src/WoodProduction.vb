@@ -19,6 +19,8 @@ Public Class WoodProduction
             grid.MasterGridViewTemplate.AutoGenerateColumns = False
         Next
 
+        VirginWoodTab.IsSelected = True
+
         Try
             LoadDropDowns()
             LoadGrids()
@@ -26,8 +28,6 @@ Public Class WoodProduction
         Catch ex As Exception
             handleError(ex, "Wood Production")
         End Try
-
-        VirginWoodTab.IsSelected = True
 
     End Sub
 
@@ -78,7 +78,7 @@ Public Class WoodProduction
 
     ''' <summary>
     ''' A model opened from an older file holds its Element 4 fiber supply (more than six rows); it
-    ''' is shown read-only on its own tab.
+    ''' is shown read-only on its own tab, which comes first.
     ''' </summary>
     Private Sub LoadPreviousVersionData()
         Dim _FiberData As DataTable = _DataFacade.GetFiberData(ModelID)
@@ -89,6 +89,7 @@ Public Class WoodProduction
         _Fiber.Dock = DockStyle.Fill
         PreviousVersionTab.ContentPanel.Controls.Add(_Fiber)
         RadTabStrip1.Items.Add(PreviousVersionTab)
+        PreviousVersionTab.IsSelected = True
     End Sub
 
     Private Function FiberTypeID(ByVal code As String) As Guid

@@ -646,11 +646,11 @@ BEGIN
 END $$;
 
 -- DataLoader: the land-use values with the names of their choices, and a new value.
-CREATE FUNCTION GetLandUseLookupList() RETURNS TABLE ("LandUseValueID" uuid, "ValueType" varchar, "LandUseType" varchar,
+CREATE FUNCTION GetLandUseLookupList() RETURNS TABLE ("ValueType" varchar, "LandUseType" varchar,
 	"Domain" varchar, "LandType" varchar, "LandSubType" varchar, "Continent" varchar, "PlantType" varchar, "PlantAge" varchar,
 	"SoilType" varchar, "MoistureType" varchar, "AboveGroundBiomass" varchar, "Degradation" varchar, "Value" numeric,
 	"MinValue" numeric, "MaxValue" numeric) LANGUAGE sql STABLE AS $$
-	SELECT v."LandUseValueID", vt."Description", lu."Description", d."Description", lt."Description", lst."Description",
+	SELECT vt."Description", lu."Description", d."Description", lt."Description", lst."Description",
 		c."Description", pt."Description", pa."Description", st."Description", mt."Description", agb."Description",
 		deg."Description", trim_scale(v."Value"), trim_scale(v."MinValue"), trim_scale(v."MaxValue")
 	FROM "LandUseValue" v

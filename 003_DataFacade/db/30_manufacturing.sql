@@ -106,9 +106,11 @@ CREATE FUNCTION Emission_Save("EmissionID" uuid, "ModelId" uuid, "SourceName" te
 		"EmissionType" = EXCLUDED."EmissionType", "CO2eq" = EXCLUDED."CO2eq", "BiomassCO2eq" = EXCLUDED."BiomassCO2eq"
 $$;
 
+-- Emission_S_List: a source without a type shows the empty choice.
 CREATE FUNCTION Emission_S_List("ModelID" uuid) RETURNS TABLE ("EmissionID" uuid, "ModelID" uuid, "SourceName" varchar,
 	"EmissionType" uuid, "SumFuelsBurned" numeric, "SumCO2Eq" numeric, "BiomassCO2eq" numeric) LANGUAGE sql STABLE AS $$
-	SELECT e."EmissionID", e."ModelID", e."SourceName", e."EmissionType", e."SumFuelsBurned", e."SumCO2Eq", e."BiomassCO2eq"
+	SELECT e."EmissionID", e."ModelID", e."SourceName", COALESCE(e."EmissionType", '00000000-0000-0000-0000-000000000000'),
+		e."SumFuelsBurned", e."SumCO2Eq", e."BiomassCO2eq"
 	FROM "EmissionFigures" e WHERE e."ModelID" = $1 ORDER BY e."CreatedDate"
 $$;
 

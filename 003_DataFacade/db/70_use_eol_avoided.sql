@@ -35,16 +35,18 @@ SELECT c."CarbonInProductDetailID", c."ModelID", c."Description", c."CreatedDate
 		+ COALESCE(u."N2OFactor", 0) * m."GwpNitrous") / 1000, 4) AS "Emissions",
 	COALESCE(c."EmissionType", '00000000-0000-0000-0000-000000000000') AS "EmissionTypeID",
 	COALESCE(t."Description", '') AS "EmissionType", COALESCE(t."Code", '') AS "EmissionTypeCode",
-	COALESCE(c."AccountedID", '00000000-0000-0000-0000-000000000000') AS "AccountedId",
+	COALESCE(c."AccountedID", n."LookupID") AS "AccountedId",
 	COALESCE(a."Description", '') AS "Accounted", COALESCE(a."Code", '') AS "AccountedCode"
 FROM "CarbonInProductCalc" c
 	JOIN "Model" m ON m."ModelID" = c."ModelID"
 	LEFT JOIN "ProductUseFactor" u ON u."ProductGroupID" = c."ProductGroupID"
 	LEFT JOIN "Lookup" t ON t."LookupID" = c."EmissionType"
-	LEFT JOIN "Lookup" a ON a."LookupID" = c."AccountedID";
+	LEFT JOIN "Lookup" a ON a."LookupID" = c."AccountedID"
+	LEFT JOIN "Lookup" n ON n."TypeCode" = 'YESNO' AND n."Code" = 'NO';
 
 -- ProductUse_S: 0 the products and a 'Total' row; 1 'Direct Total', 'Indirect Total' and 'Total'. Emissions
--- accounted for elsewhere are not summed; a product without an emission type counts as indirect.
+-- accounted for elsewhere are not summed; a product without an emission type counts as indirect, without the
+-- accounted choice as not accounted for elsewhere.
 CREATE FUNCTION ProductUse_S("ModelID" uuid) RETURNS SETOF refcursor LANGUAGE plpgsql AS $$
 DECLARE
 	c0 refcursor := 'productuse';
@@ -56,7 +58,8 @@ BEGIN
 		UNION ALL
 		SELECT '00000000-0000-0000-0000-000000000000', ProductUse_S."ModelID", 'Total', NULL, COALESCE(sum(p."Total"), 0),
 			COALESCE(sum(p."Emissions") FILTER (WHERE p."AccountedCode" <> 'YES'), 0),
-			'00000000-0000-0000-0000-000000000000', '', '', '00000000-0000-0000-0000-000000000000', '', '', 1
+			'00000000-0000-0000-0000-000000000000', '', '', (SELECT n."LookupID" FROM "Lookup" n WHERE n."TypeCode" = 'YESNO'
+				AND n."Code" = 'NO'), '', '', 1
 		FROM "ProductUseFigures" p WHERE p."ModelID" = ProductUse_S."ModelID") x
 		ORDER BY x.n, x."CreatedDate";
 	RETURN NEXT c0;
@@ -99,7 +102,7 @@ SELECT c."CarbonInProductDetailID" AS "ProductID", c."ModelID", c."CreatedDate",
 		AS "MethaneReleasedCO2Eq",
 	COALESCE(c."DiscardedEmissionType", '00000000-0000-0000-0000-000000000000') AS "DiscardedEmissionType",
 	COALESCE(dt."Description", '') AS "DiscardedEmission", COALESCE(dt."Code", '') AS "DiscardedCode",
-	COALESCE(c."GeneralQuantity", 0) * COALESCE(c."ManufacturedQuantity", 0) AS "MfgWasteQuantity",
+	round(COALESCE(c."GeneralQuantity", 0) * COALESCE(c."ManufacturedQuantity", 0), 4) AS "MfgWasteQuantity",
 	COALESCE(c."FractionNotLandfilled", 0) AS "FractionWasteLandfilled",
 	round(LandfillMethane(COALESCE(c."GeneralQuantity", 0) * COALESCE(c."ManufacturedQuantity", 0)
 		* COALESCE(c."ManufacturedBiomassCarbon", 0) * COALESCE(c."FractionNotLandfilled", 0), c."MillSequestered",
@@ -194,9 +197,9 @@ FROM (SELECT r."AvoidedRecycledID", r."ModelID", r."ProductGroupID", g."Descript
 		JOIN "ProductGroup" g ON g."ProductGroupID" = r."ProductGroupID"
 		LEFT JOIN "LandFillType" l ON l."LandFillTypeID" = r."LandfillTypeID") x;
 
--- AvoidedRecycled_S: 0 the sources (a row for each product group is made the first time) and a 'Total' row;
--- 1 the summary: each source's carbon landfilled (t C), methane avoided (t CH4) and net avoided emissions, then
--- 'Total'.
+-- AvoidedRecycled_S: 0 the sources (a row for each product group of fiber products is made the first time) and a
+-- 'Total' row; 1 the summary: each source's carbon landfilled (t C), methane avoided (t CH4) and net avoided
+-- emissions, then 'Total'.
 CREATE FUNCTION AvoidedRecycled_S("ModelID" uuid) RETURNS SETOF refcursor LANGUAGE plpgsql AS $$
 DECLARE
 	c0 refcursor := 'recycled';
@@ -205,6 +208,8 @@ BEGIN
 	INSERT INTO "AvoidedRecycled" ("ModelID", "ProductGroupID")
 	SELECT AvoidedRecycled_S."ModelID", g."ProductGroupID" FROM "ProductGroup" g
 	WHERE EXISTS (SELECT 1 FROM "Model" m WHERE m."ModelID" = AvoidedRecycled_S."ModelID")
+		AND EXISTS (SELECT 1 FROM "ProductGrade" pg WHERE pg."ProductGroupID" = g."ProductGroupID"
+			AND pg."Description" <> 'Biomass Energy Product')
 		AND NOT EXISTS (SELECT 1 FROM "AvoidedRecycled" r WHERE r."ModelID" = AvoidedRecycled_S."ModelID"
 			AND r."ProductGroupID" = g."ProductGroupID");
 	OPEN c0 FOR SELECT x."AvoidedRecycledID", x."ProductGroupID", x."Source", x."AmountUsed", x."LandfillPotential",
@@ -259,8 +264,8 @@ FROM (SELECT x.*,
 		CASE WHEN x."ACLandFillTypeID" IS NULL THEN 0 ELSE round(LandfillMethane(x."QuantityBurnedEOL" * x."BiomassCarbon",
 			x."ACSequestered", l."MethaneCorrectionFactor", x."ACGenerated", x."ACOxidized") * x."GwpMethane", 4) END AS "MethaneAvoided"
 	FROM (SELECT c."CarbonInProductDetailID", c."ModelID", c."CreatedDate", c."Description" AS "ProductDescription",
-			CASE WHEN c."ProductTypeDescription" = 'Biomass Energy Product' THEN COALESCE(c."GeneralQuantity", 0)
-				ELSE COALESCE(c."GeneralQuantity", 0) * COALESCE(c."FractionBurned", 0) END AS "QuantityBurnedEOL",
+			round(CASE WHEN c."ProductTypeDescription" = 'Biomass Energy Product' THEN COALESCE(c."GeneralQuantity", 0)
+				ELSE COALESCE(c."GeneralQuantity", 0) * COALESCE(c."FractionBurned", 0) END, 4) AS "QuantityBurnedEOL",
 			COALESCE(c."EnergyContent", 0) AS "EnergyContent", c."FuelReplacedID", c."ACLandFillTypeID",
 			COALESCE(c."GeneralBiomassCarbon", g."BiomassCarbonContentOfProduct", 0) AS "BiomassCarbon",
 			CASE WHEN c."ACCarbon" > 0 THEN c."ACCarbon" ELSE g."CarbonPermanentlySequestered" END AS "ACSequestered",
@@ -283,23 +288,23 @@ BEGIN
 	OPEN c0 FOR SELECT x."CarbonInProductDetailID", x."ProductDescription", x."QuantityBurnedEOL", x."EnergyContent",
 			x."ReportEnergyContent", x."FuelReplacedID", x."FuelReplaced", x."AvoidedEmissions" FROM (
 		SELECT a."CarbonInProductDetailID", a."ProductDescription", a."QuantityBurnedEOL", a."EnergyContent",
-			a."QuantityBurnedEOL" * a."EnergyContent" AS "ReportEnergyContent",
+			round(a."QuantityBurnedEOL" * a."EnergyContent", 4) AS "ReportEnergyContent",
 			COALESCE(a."FuelReplacedID", '00000000-0000-0000-0000-000000000000') AS "FuelReplacedID", a."FuelReplaced",
 			a."AvoidedEmissions", 0 AS n, a."CreatedDate"
 		FROM "AvoidedCombustionFigures" a WHERE a."ModelID" = AvoidedCombustion_S."ModelID"
 		UNION ALL
 		SELECT NULL, 'Total', COALESCE(sum(a."QuantityBurnedEOL"), 0), NULL,
-			COALESCE(sum(a."QuantityBurnedEOL" * a."EnergyContent"), 0), NULL, '', COALESCE(sum(a."AvoidedEmissions"), 0), 1, NULL
+			COALESCE(sum(round(a."QuantityBurnedEOL" * a."EnergyContent", 4)), 0), NULL, '', COALESCE(sum(a."AvoidedEmissions"), 0), 1, NULL
 		FROM "AvoidedCombustionFigures" a WHERE a."ModelID" = AvoidedCombustion_S."ModelID") x
 		ORDER BY x.n, x."CreatedDate";
 	RETURN NEXT c0;
 	OPEN c1 FOR SELECT x."ProductDescription", x."QuantityBurnedEOL", x."EnergyProduced", x."FuelReplaced",
 			x."FossilFuelAvoided", x."MethaneAvoided", x."AvoidedEmissions" FROM (
-		SELECT a."ProductDescription", a."QuantityBurnedEOL", a."QuantityBurnedEOL" * a."EnergyContent" AS "EnergyProduced",
+		SELECT a."ProductDescription", a."QuantityBurnedEOL", round(a."QuantityBurnedEOL" * a."EnergyContent", 4) AS "EnergyProduced",
 			a."FuelReplaced", a."FossilFuelAvoided", a."MethaneAvoided", a."AvoidedEmissions", 0 AS n, a."CreatedDate"
 		FROM "AvoidedCombustionFigures" a WHERE a."ModelID" = AvoidedCombustion_S."ModelID"
 		UNION ALL
-		SELECT 'Total', COALESCE(sum(a."QuantityBurnedEOL"), 0), COALESCE(sum(a."QuantityBurnedEOL" * a."EnergyContent"), 0),
+		SELECT 'Total', COALESCE(sum(a."QuantityBurnedEOL"), 0), COALESCE(sum(round(a."QuantityBurnedEOL" * a."EnergyContent", 4)), 0),
 			'', COALESCE(sum(a."FossilFuelAvoided"), 0), COALESCE(sum(a."MethaneAvoided"), 0),
 			COALESCE(sum(a."AvoidedEmissions"), 0), 1, NULL
 		FROM "AvoidedCombustionFigures" a WHERE a."ModelID" = AvoidedCombustion_S."ModelID") x

@@ -1,4 +1,6 @@
 Imports System.Data.Common
+Imports System.Reflection
+Imports CarbonModeling
 
 ''' <summary>
 ''' Land-based carbon: an area's pools from the land-use values, its save, edit, basis and delete, the summary,
@@ -132,6 +134,9 @@ Public Class LandUseTests
 	Public Sub ChoiceListsNarrowToTheLandUse()
 		Dim cmd As DbCommand = _DataFacade.CarbonDatabase.GetStoredProcCommand("GetLandUseLookupList_S")
 		_DataFacade.CarbonDatabase.AddInParameter(cmd, "@LandUseTypeID", DbType.Guid, Lookup("LANDUSETYPE", "GRASSLAND"))
+		_DataFacade.CarbonDatabase.AddInParameter(cmd, "@DomainID", DbType.Guid, Lookup("DOMAIN", "TEMPERATE"))
+		' A forest land type left over from an earlier choice does not narrow the grassland lists.
+		_DataFacade.CarbonDatabase.AddInParameter(cmd, "@LandTypeID", DbType.Guid, Lookup("LANDTYPE", "TEMPCONT"))
 		Dim lists As DataSet = _DataFacade.CarbonDatabase.ExecuteDataSet(cmd)
 		Dim landUse As DataTable = lists.Tables(0)
 		Assert.Equal("LANDUSETYPE", landUse.Rows(0)("TypeCode"))
@@ -139,6 +144,8 @@ Public Class LandUseTests
 		Assert.Equal(6, landUse.Rows.Count)
 		Dim landTypes As DataTable = lists.Tables.Cast(Of DataTable)().First(Function(t) CStr(t.Rows(0)("TypeCode")) = "LANDTYPE")
 		Assert.Equal(New String() {"NATIVE", "IMPROVED"}, landTypes.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Code"))).ToArray())
+		Dim soils As DataTable = lists.Tables.Cast(Of DataTable)().First(Function(t) CStr(t.Rows(0)("TypeCode")) = "SOILTYPE")
+		Assert.Equal(New String() {"HAC", "LAC", "SANDY", "ORGANIC"}, soils.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Code"))).ToArray())
 	End Sub
 
 	<Fact>
@@ -297,6 +304,66 @@ Public Class LandUseTests
 		Assert.Equal("(12.5 - 12.5) ", _DataFacade.GetParamRange("LITTERCARBONSTOCKS", Lookup("LANDUSETYPE", "FORESTNATURAL"),
 			Lookup("DOMAIN", "BOREAL"), Guid.Empty, Guid.Empty, Guid.Empty, Lookup("PLANTTYPE", "BROADLEAF"), Guid.Empty, Guid.Empty,
 			Guid.Empty, Guid.Empty, Guid.Empty))
+	End Sub
+
+	<Fact>
+	Public Sub AreaEnteredOnTheScreenIsCheckedAndSaved()
+		Dim model As Guid = _DataFacade.NewModel("Land use screen")
+		Dim captions As New List(Of String)
+		Try
+			Utility.ModelID = model
+			Using dialog As New LandUseDataEntry(), closer As New System.Windows.Forms.Timer With {.Interval = 200}
+				' Each message box is answered as a user would; its title is kept.
+				AddHandler closer.Tick, Sub()
+					For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+						If open IsNot dialog AndAlso open.Modal Then
+							captions.Add(open.Text)
+							open.Close()
+						End If
+					Next
+				End Sub
+				Invoke(dialog, "OnLoad", EventArgs.Empty)
+				Dim text = Function(name As String) CType(Member(dialog, name), System.Windows.Forms.TextBox)
+				Dim list = Function(name As String) CType(Member(dialog, name), System.Windows.Forms.ComboBox)
+				' General › Land use › Pools, as the user picks the choices.
+				list("LandUseTypeList").SelectedValue = Lookup("LANDUSETYPE", "FORESTNATURAL")
+				list("DomainList").SelectedValue = Lookup("DOMAIN", "TEMPERATE")
+				list("BiomassList").SelectedValue = Lookup("ABOVEGROUNDBIOMASS", "75TO150")
+				list("LitterMoistureList").SelectedValue = Lookup("LITTERMOISTURE", "MOIST")
+				Assert.Equal(Lookup("LANDTYPE", "TEMPCONT"), list("LandTypeList").SelectedValue)
+				Assert.Equal(Lookup("CONTINENT", "AMERICAS"), list("ContinentList").SelectedValue)
+				Assert.Equal(Lookup("SOILTYPE", "HAC"), list("SoilTypeList").SelectedValue)
+
+				closer.Start()
+				Dim saveWith = Sub(name As String, area As String, life As String)
+					text("ProjectNameTextbox").Text = name : text("AreaTextBox").Text = area : text("ProjectLifeTextBox").Text = life
+					Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				End Sub
+				saveWith("  ", "100", "50")
+				saveWith("South stand", "0.4", "50")
+				saveWith("South stand", "100", "0")
+				saveWith("South stand", "100", "32768")
+				Assert.Equal(New String() {"Area Name", "Project Area", "Project Life", "Project Life"}, captions.ToArray())
+				Assert.Equal(0, Areas(model).Rows.Count)
+				saveWith("South stand", "100", "50")
+				closer.Stop()
+			End Using
+			Dim saved As DataRow = Areas(model).Rows(0)
+			Assert.Equal("South stand", saved("ProjectName"))
+			Assert.Equal(88.756D, CDec(saved("NonSoilCarbon")))
+			Assert.Equal(1347.54D, CDec(_DataFacade.GetLandUseSummaryData(model).Rows(0)("YearlyEmissions")))
+		Finally
+			Utility.ModelID = Guid.Empty
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+	End Function
+
+	Private Shared Sub Invoke(ByVal owner As Object, ByVal method As String, ByVal ParamArray args() As Object)
+		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
 	End Sub
 
 End Class

@@ -1,73 +1,186 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Telerik.WinControls.UI
+
 ''' <summary>
-''' Carbon in products: the product choices, a product's save, edit and delete, and the carbon it stores,
-''' through the data layer as the product screens call it.
+''' Carbon in products: the product screens and dialogs as the program opens them (the product dialog's
+''' Save, the list's edit and delete, the wood percentage), and the carbon a product stores.
 ''' </summary>
 Public Class ProductsTests
 
 	Private ReadOnly _DataFacade As New DataFacade.DataFacade
 
-	Private Function Grade(ByVal name As String) As DataRow
-		Return _DataFacade.GetProductDetail(Guid.Empty).Select("Description = '" & name & "'")(0)
+	Private Function Grade(ByVal name As String) As Guid
+		Return _DataFacade.GetProductDetail(Guid.Empty).Select("Description = '" & name & "'")(0)("ProductGradeID")
 	End Function
 
 	Private Function Landfill(ByVal code As String) As Guid
 		Return _DataFacade.GetLandFill().Select("Code = '" & code & "'")(0)("LandFillTypeID")
 	End Function
 
+	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+	End Function
+
+	Private Shared Function Invoke(ByVal owner As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
+		Return owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
+	End Function
+
+	Private Shared Sub SetValue(ByVal owner As Object, ByVal name As String, ByVal value As Decimal)
+		CType(Member(owner, name), RadSpinEditor).Value = value
+	End Sub
+
 	''' <summary>
-	''' Saves a product the way ProductsDetail.SaveProduct does (Guid.Empty product: a new one).
+	''' Answers every message box as a user would, with its first button (OK or Yes), keeping its title.
 	''' </summary>
-	Private Sub SaveProduct(ByVal model As Guid, ByVal product As Guid, ByVal description As String, ByVal grade As Guid,
-			ByVal quantity As Decimal, ByVal carbon As Decimal, ByVal halfLife As Decimal, ByVal landfilled As Decimal,
-			ByVal landfill As Guid)
-		_DataFacade.ProductDetailUpdate(model, product, description, grade, quantity, carbon, halfLife, 0.1D, 0.2D,
-			landfilled, landfill, 0.88D, 0.1D, 0.5D, 0.005D, 0.3D, 0.5D, landfill, Guid.Empty, Guid.Empty, Guid.Empty)
+	Private Shared Function Answerer(ByVal captions As List(Of String)) As Timer
+		Dim closer As New Timer With {.Interval = 200}
+		AddHandler closer.Tick, Sub()
+			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+				If open.Modal Then
+					captions.Add(open.Text)
+					open.DialogResult = DialogResult.Yes
+					open.Close()
+				End If
+			Next
+		End Sub
+		closer.Start()
+		Return closer
+	End Function
+
+	''' <summary>
+	''' Fills the new-product dialog as a user does: description, a grade from the type menu (its defaults),
+	''' quantity and end-of-life fate.
+	''' </summary>
+	Private Sub Fill(ByVal dialog As ProductsDetail, ByVal description As String, ByVal grade As Guid, ByVal quantity As Decimal,
+			ByVal burned As Decimal, ByVal recycled As Decimal, ByVal landfilled As Decimal)
+		CType(Member(dialog, "GDescriptionTextBox"), TextBox).Text = description
+		Dim type As RadDropDownButton = Member(dialog, "radButtonType")
+		type.Text = _DataFacade.GetProductDetail(grade).Rows(0)("Description")
+		type.Tag = grade
+		Invoke(dialog, "UpdateDefaults", grade, False)
+		SetValue(dialog, "GQuantityTextBox", quantity)
+		SetValue(dialog, "BurnedTextBox", burned)
+		SetValue(dialog, "RecycledTextBox", recycled)
+		SetValue(dialog, "LandfilledTextBox", landfilled)
 	End Sub
 
 	<Fact>
 	Public Sub TypeMenuCascadesToGradeDefaults()
-		Dim types As DataTable = _DataFacade.GetProductData()
-		Dim wood As DataRow = types.Select("Description = 'Solid wood products'")(0)
-		Dim lumber As DataRow = _DataFacade.GetProductSubGroupData(wood("ProductID")).Select("Description = 'Lumber'")(0)
-		Dim softwood As DataRow = _DataFacade.GetProductGrade(lumber("ProductSubGroupID")).Select("Description = 'Softwood lumber'")(0)
-
-		Dim defaults As DataTable = _DataFacade.GetProductDetail(softwood("ProductGradeID"))
-		Assert.Equal(1, defaults.Rows.Count)
-		Assert.Equal(0.5D, CDec(defaults.Rows(0)("BiomassCarbonContentOfProduct")))
-		Assert.Equal(40D, CDec(defaults.Rows(0)("HalfLifeOfEachProduct")))
-		Assert.Equal(0.88D, CDec(defaults.Rows(0)("CarbonPermanentlySequestered")))
-		' The grade's group is the one the avoided-emissions dialog takes its landfill defaults from.
-		Dim group As DataTable = _DataFacade.GetProductGroupFromProductType(softwood("ProductGradeID"))
-		Assert.Equal(softwood("ProductGroupTypeID"), group.Rows(0)("ProductGroupID"))
-		Assert.Equal("Wood products", group.Rows(0)("Description"))
+		Dim model As Guid = _DataFacade.NewModel("Product menu test")
+		Try
+			Utility.ModelID = model
+			Using dialog As New ProductsDetail()
+				Dim type As RadDropDownButton = Member(dialog, "radButtonType")
+				Dim wood As RadMenuItem = type.Items.Cast(Of RadMenuItem).First(Function(i) i.Text = "Solid wood products")
+				Dim lumber As RadMenuItem = wood.Items.Cast(Of RadMenuItem).First(Function(i) i.Text = "Lumber")
+				Dim softwood As RadMenuItem = lumber.Items.Cast(Of RadMenuItem).First(Function(i) i.Text = "Softwood lumber")
+				' The grade item carries "grade,group"; picking it fills the grade's defaults.
+				Dim tag() As String = CStr(softwood.Tag).Split(","c)
+				Assert.Equal(Grade("Softwood lumber"), New Guid(tag(0)))
+				Assert.Equal(_DataFacade.GetProductGroupFromProductType(New Guid(tag(0))).Rows(0)("ProductGroupID"), New Guid(tag(1)))
+				Invoke(dialog, "UpdateDefaults", New Guid(tag(0)), False)
+				Assert.Equal(0.5D, CType(Member(dialog, "GBiomassTextBox"), RadSpinEditor).Value)
+				Assert.Equal(40D, CType(Member(dialog, "GHalfLifeTextBox"), RadSpinEditor).Value)
+				Assert.Equal(0.88D, CType(Member(dialog, "CarbonTextBox"), RadSpinEditor).Value)
+				Assert.Equal("Default: 40.0000 (years)", CType(Member(dialog, "HalfLifeDefaultLabel"), Label).Text)
+			End Using
+		Finally
+			Utility.ModelID = Guid.Empty
+			_DataFacade.DeleteModel(model)
+		End Try
 	End Sub
 
 	<Fact>
 	Public Sub ProductIsSavedEditedAndDeleted()
 		Dim model As Guid = _DataFacade.NewModel("Products test")
+		Dim captions As New List(Of String)
 		Try
-			Dim lumber As Guid = Grade("Softwood lumber")("ProductGradeID")
-			SaveProduct(model, Guid.Empty, "Studs", lumber, 1000, 0.5D, 40, 0.6D, Landfill("MANAGEDANAEROBIC"))
+			Utility.ModelID = model
+			Using dialog As New ProductsDetail()
+				Fill(dialog, "Studs", Grade("Softwood lumber"), 1000, 0.1D, 0.2D, 0.6D)
+				CType(Member(dialog, "EndOfLifeLandfillTypeList"), ComboBox).SelectedValue = Landfill("MANAGEDANAEROBIC")
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+			End Using
+			Using screen As New CarbonInProducts()
+				Dim products As RadGridView = Member(screen, "ProductsGridView")
+				Assert.Equal(1, products.Rows.Count)
+				Assert.Equal("Studs", products.Rows(0).Cells("Description").Value)
+				Dim totals As RadGridView = Member(screen, "CalculationGrid")
+				Assert.Equal("Total", totals.Rows(1).Cells("Description").Value)
+			End Using
 			Dim row As DataRow = _DataFacade.GetCarbonInProductDataDetail(model).Rows(0)
-			Assert.Equal("Studs", row("Description"))
 			Assert.Equal("Softwood lumber", row("ProductTypeDescription"))
-			Assert.Equal("Solid wood products", row("Type"))
 			Assert.Equal(Landfill("MANAGEDANAEROBIC"), row("TypeOfLandfill"))
 
-			' The gate dialog leaves the end-of-life values off: they keep what is stored.
-			Dim id As Guid = row("CarbonInProductDetailID")
-			_DataFacade.ProductDetailUpdate(model, id, "Studs (kiln dried)", lumber, 1200, 0.5D, 40, Decimal.MinValue,
-				Decimal.MinValue, Decimal.MinValue, Guid.Empty, Decimal.MinValue, Decimal.MinValue, Decimal.MinValue,
-				0.005D, 0.3D, 0.5D, Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty)
+			' The gate screen edits with the gate dialog: the end-of-life values it does not show are kept.
+			Using dialog As New ProductsDetailGate(row)
+				CType(Member(dialog, "GDescriptionTextBox"), TextBox).Text = "Studs (kiln dried)"
+				SetValue(dialog, "GQuantityTextBox", 1200)
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+			End Using
 			row = _DataFacade.GetCarbonInProductDataDetail(model).Rows(0)
 			Assert.Equal("Studs (kiln dried)", row("Description"))
 			Assert.Equal(1200D, CDec(row("GeneralQuantity")))
 			Assert.Equal(0.6D, CDec(row("FractionLandfilled")))
-			Assert.Equal(Guid.Empty, row("TypeOfMillLandfill"))
 
-			_DataFacade.DeleteCarbonInProductDataDetail(id)
+			Using host As New Form(), screen As New CarbonInProductsGate()
+				' Shown, as on its tab: the first product is the selected one.
+				host.Controls.Add(screen)
+				host.Show()
+				Application.DoEvents()
+				Using answer As Timer = Answerer(captions)
+					Invoke(screen, "DeleteSelectedToolStripMenuItem_Click", screen, EventArgs.Empty)
+				End Using
+			End Using
+			Assert.Equal(New String() {"Delete Record"}, captions.ToArray())
 			Assert.Equal(0, _DataFacade.GetCarbonInProductDataDetail(model).Rows.Count)
 		Finally
+			Utility.ModelID = Guid.Empty
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Description, type, the end-of-life fractions and the landfill type are checked before the save; each
+	''' refusal says why and saves nothing.
+	''' </summary>
+	<Fact>
+	Public Sub ProductWithoutDescriptionTypeOrValidFractionsIsRefused()
+		Dim model As Guid = _DataFacade.NewModel("Product checks test")
+		Dim captions As New List(Of String)
+		Try
+			Utility.ModelID = model
+			Using dialog As New ProductsDetail(), answer As Timer = Answerer(captions)
+				Dim errors As ErrorProvider = Member(dialog, "ErrorProvider1")
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				CType(Member(dialog, "GDescriptionTextBox"), TextBox).Text = "Studs"
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				Assert.Equal(New String() {"Description", "Description"}, captions.ToArray())
+
+				' 0.5 + 0.3 + 0.3 = 1.1 of the product: refused.
+				Fill(dialog, "Studs", Grade("Softwood lumber"), 1000, 0.5D, 0.3D, 0.3D)
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				Assert.Equal("The values of Burned, Recycled and Landfilled must be between 0 and 1.", errors.GetError(Member(dialog, "BurnedTextBox")))
+				' Landfilled without a landfill type: refused.
+				SetValue(dialog, "LandfilledTextBox", 0.2D)
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				Assert.NotEqual("", errors.GetError(Member(dialog, "EndOfLifeLandfillTypeList")))
+				' A fraction over 1 on its own: refused.
+				CType(Member(dialog, "EndOfLifeLandfillTypeList"), ComboBox).SelectedValue = Landfill("UNMANAGEDDEEP")
+				SetValue(dialog, "MFractionTextBox", 1.5D)
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+				Assert.NotEqual("", errors.GetError(Member(dialog, "MFractionTextBox")))
+				Assert.Equal(5, captions.Count)
+				Assert.Equal(0, _DataFacade.GetCarbonInProductDataDetail(model).Rows.Count)
+
+				SetValue(dialog, "MFractionTextBox", 0)
+				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
+			End Using
+			Assert.Equal(5, captions.Count)
+			Assert.Equal(Landfill("UNMANAGEDDEEP"), _DataFacade.GetCarbonInProductDataDetail(model).Rows(0)("TypeOfLandfill"))
+		Finally
+			Utility.ModelID = Guid.Empty
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
@@ -83,8 +196,9 @@ Public Class ProductsTests
 	Public Sub StoredCarbonOfOneProductFollowsTheCalculationMethod()
 		Dim model As Guid = _DataFacade.NewModel("Stored carbon test")
 		Try
-			SaveProduct(model, Guid.Empty, "Studs", Grade("Softwood lumber")("ProductGradeID"), 1000, 0.5D, 40, 0.6D,
-				Landfill("MANAGEDANAEROBIC"))
+			Dim anaerobic As Guid = Landfill("MANAGEDANAEROBIC")
+			_DataFacade.ProductDetailUpdate(model, Guid.Empty, "Studs", Grade("Softwood lumber"), 1000, 0.5D, 40, 0.1D, 0.2D,
+				0.6D, anaerobic, 0.88D, 0.1D, 0.5D, 0.005D, 0.3D, 0.5D, anaerobic, Guid.Empty, Guid.Empty, Guid.Empty)
 			Dim halfLife As Guid = _DataFacade.GetLookups(False, "CALCTYPE", "HALFLIFE").Rows(0)("LookupID")
 			_DataFacade.Model_Update(model, Short.MinValue, halfLife, Guid.Empty)
 
@@ -108,16 +222,36 @@ Public Class ProductsTests
 	End Sub
 
 	''' <summary>
-	''' The gate screen and both summaries read the 'Total' row; it is there, zero, before any product.
+	''' The gate screen reads the 'Total' row when it is made: it opens on a model without products.
 	''' </summary>
 	<Fact>
-	Public Sub TotalRowIsThereWithoutProducts()
+	Public Sub GateScreenOpensWithoutProducts()
 		Dim model As Guid = _DataFacade.NewModel("Empty products test")
 		Try
-			Dim totals As DataTable = _DataFacade.GetCarbonInProductTotals(model)
-			Assert.Equal(1, totals.Rows.Count)
-			Assert.Equal(0D, CDec(totals.Select("Description = 'Total'")(0)("TotalCO2eq")))
+			Utility.ModelID = model
+			Using screen As New CarbonInProductsGate()
+				Dim totals As RadGridView = Member(screen, "CalculationGrid")
+				Assert.Equal("Total", totals.Rows(0).Cells("Description").Value)
+				Assert.Equal(0D, CDec(totals.Rows(0).Cells("BiomassCoEqGate").Value))
+			End Using
 		Finally
+			Utility.ModelID = Guid.Empty
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	<Fact>
+	Public Sub WoodPercentageIsSaved()
+		Dim model As Guid = _DataFacade.NewModel("Wood percentage test")
+		Try
+			Utility.ModelID = model
+			Using popup As New WoodPercentagePopup()
+				SetValue(popup, "LBCPercentage", 75)
+				Invoke(popup, "SaveButton_Click", popup, EventArgs.Empty)
+			End Using
+			Assert.Equal(75S, _DataFacade.GetProjects(model).Rows(0)("WoodPercentage"))
+		Finally
+			Utility.ModelID = Guid.Empty
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub

@@ -2,6 +2,10 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports CarbonModeling
 
+' The program keeps the model in use in Utility's shared state, which several test classes set: they run one
+' at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The start of a model: new model, model files, project information checks and report text, through
 ''' the program's Utility as the main window joins it.

@@ -155,6 +155,31 @@ Public Class SummaryTests
 	End Sub
 
 	''' <summary>
+	''' Export Summary › Excel writes the summary's rows, as the file dialog names the file.
+	''' </summary>
+	<Fact>
+	Public Sub ExcelExportWritesTheSummaryRows()
+		Dim model As Guid = NewModelWithFigures(_DataFacade, "Excel export", "CRADLETOGRAVE")
+		Dim sheet As String = Path.Combine(Path.GetTempPath(), "Excel export Summary.xls")
+		Try
+			File.Delete(sheet)
+			Screen.FileName = sheet
+			Dim summary As New SummaryGrave
+			summary.RefreshCalcs()
+			Dim messages As List(Of String) = Screen.Answering(DialogResult.OK,
+				Sub() Screen.Run(summary, "ExcelFormatxlsToolStripMenuItem_Click", summary, EventArgs.Empty))
+			Assert.Single(messages)
+			Dim text As String = File.ReadAllText(sheet)
+			Assert.Contains("Manufacturing emissions", text)
+			Assert.Matches("Manufacturing emissions</Data></Cell>\s*<Cell><Data ss:Type=""Number"">1000</Data></Cell>\s*<Cell><Data ss:Type=""Number"">300</Data>", text)
+			Assert.Contains("Total avoided emissions", text)
+		Finally
+			File.Delete(sheet)
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
+	''' <summary>
 	''' Upload asks first: No sends nothing; Yes sends the model file to UploadURL under the model's name and, on
 	''' the server's empty answer, says the data was sent.
 	''' </summary>
@@ -206,6 +231,9 @@ Friend Module Screen
 
 	Private Const AnyMember As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
+	''' <summary>The file name that Answering types into a file dialog.</summary>
+	Public FileName As String
+
 	''' <summary>A control or field of a screen, by name.</summary>
 	Public Function Part(Of T)(ByVal owner As Object, ByVal name As String) As T
 		Dim prop As PropertyInfo = owner.GetType().GetProperty(name, AnyMember)
@@ -227,8 +255,8 @@ Friend Module Screen
 	End Function
 
 	''' <summary>
-	''' Runs the action, answering each message box it shows and closing each other dialog; returns "caption: text"
-	''' of each message box and the title of each other dialog, in order.
+	''' Runs the action, answering each message box and each other dialog it shows; returns "caption: text" of each
+	''' message box and the title of each other dialog, in order.
 	''' </summary>
 	Public Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
 		Dim messages As New List(Of String)
@@ -243,7 +271,15 @@ Friend Module Screen
 							shown.DialogResult = answer
 						ElseIf shown.Modal AndAlso answered.Add(shown) Then
 							messages.Add(shown.Text)
-							shown.DialogResult = DialogResult.Cancel
+							Dim owner As FieldInfo = shown.GetType().GetField("owner", AnyMember)
+							Dim fileDialog As FileDialog = If(owner Is Nothing, Nothing, TryCast(owner.GetValue(shown), FileDialog))
+							If fileDialog Is Nothing Then
+								shown.DialogResult = answer
+							Else
+								' A file dialog: the name typed in, then its Save/Open button.
+								Part(Of ComboBox)(fileDialog, "fileNameComboBox").Text = FileName
+								Part(Of Button)(fileDialog, "openSaveButton").PerformClick()
+							End If
 						End If
 					Next
 				End Sub
