@@ -1,6 +1,11 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports CarbonModeling
+Imports Telerik.WinControls.UI
+
 ''' <summary>
-''' Element 3, Manufacturing emissions: combustion sources, the GHG fuel calculator, imports and exports,
-''' through the data layer as the program calls it.
+''' Element 3, Manufacturing emissions: combustion sources, the GHG fuel calculator, gases and exports,
+''' through the screens as the program opens them.
 ''' </summary>
 Public Class ManufacturingTests
 
@@ -14,119 +19,234 @@ Public Class ManufacturingTests
 		Return CType(_DataFacade.FuelLookup_Get().Select("FuelName = '" & name & "'")(0)("FuelLookupID"), Guid)
 	End Function
 
-	Private Function Total(ByVal model As Guid, ByVal emissionType As String, ByVal column As String) As Decimal
-		Return CDec(_DataFacade.EmissionFuelTotal_Get(model).Select("EmissionType = '" & emissionType & "'")(0)(column))
+	Private Function NewModel(ByVal name As String) As Guid
+		Utility.ModelID = _DataFacade.NewModel(name)
+		_DataFacade.Model_Update(Utility.ModelID, Short.MinValue, Guid.Empty, Guid.Empty, 21, 310)
+		Return Utility.ModelID
 	End Function
 
+	Private Shared Function Total(ByVal grid As RadGridView, ByVal emissionType As String, ByVal column As String) As Decimal
+		Return CDec(CType(grid.DataSource, DataTable).Select("EmissionType = '" & emissionType & "'")(0)(column))
+	End Function
+
+	<Fact>
+	Public Sub SourcesAreAddedEditedAndDeletedOnTheTab()
+		Dim model As Guid = NewModel("Manufacturing sources")
+		Dim captions As New List(Of String)
+		Try
+			Using host As New Form(), answer As Timer = Answerer(captions, DialogResult.Yes)
+				Dim manufacturing As New EmissionsManufacturing With {.Dock = DockStyle.Fill}
+				host.Controls.Add(manufacturing)
+				host.Show()
+				Click(manufacturing, "MenuNewSource_Click")
+				Dim sources As RadGridView = Member(manufacturing, "EmissionsGridView")
+				Assert.Equal(1, sources.Rows.Count)
+				Assert.Equal("New Source", sources.Rows(0).Cells("SourceName").Value)
+
+				With sources.Rows(0)
+					.Cells("SourceName").Value = "Kiln"
+					.Cells("EmissionType").Value = LookupID("EMISSIONTYPE", "INDIRECT")
+					.Cells("SumCO2Eq").Value = 12.5D
+				End With
+				Click(manufacturing, "EmissionsGridView_CellEndEdit", New GridViewCellEventArgs(sources.Rows(0), sources.Columns("SumCO2Eq"), 0, 4), sources)
+				Dim totals As RadGridView = Member(manufacturing, "CalculationGrid")
+				Assert.Equal(12.5D, Total(totals, "Indirect", "SumCO2Eq"))
+				Assert.Equal(12.5D, Total(totals, "Total", "SumCO2Eq"))
+				Assert.Equal("Kiln", _DataFacade.Emission_GetList(model).Rows(0)("SourceName"))
+
+				Click(manufacturing, "MenuDeleteSelectedArea_Click")
+				Assert.Equal(0, sources.Rows.Count)
+				Assert.Equal(0D, Total(totals, "Total", "SumCO2Eq"))
+				Assert.Equal(New List(Of String) From {"Delete Record"}, captions)
+			End Using
+		Finally
+			_DataFacade.DeleteModel(model)
+		End Try
+	End Sub
+
 	''' <summary>
-	''' A new source as the menu adds it, typed in figures while it has no fuels, then fuels from the fuel
-	''' calculator: the source's CO2 eq. and the totals follow its fuels, an edit and a delete of a fuel
-	''' included, and the source goes with its fuels.
+	''' The fuel calculator's own CO2 eq. figure is the one stored, with two GWP sets. Hand-computed, 800 GJ of
+	''' diesel (74.1, 0.003, 0.0006 kg/GJ): 59.28 t CO2, 0.0024 t CH4, 0.00048 t N2O; GWP 21/310: 59.28 + 0.0504 +
+	''' 0.1488 = 59.4792, shown 59.48. 1250 GJ of wood (112, 0.03, 0.004): CH4 0.0375 t, N2O 0.005 t; 21/310:
+	''' 0.7875 + 1.55 = 2.34 (its 140 t CO2 apart as biomass CO2); 29.8/273: 1.1175 + 1.365 = 2.4825, shown 2.48.
+	''' 1000 GJ at 0.12085, 0.00005, 0.00001 kg/GJ: 0.12085 + 0.00105 + 0.0031 = 0.125, shown 0.12 as
+	''' Decimal.Round gives it.
 	''' </summary>
 	<Fact>
-	Public Sub SourceFiguresFollowItsFuels()
-		Dim model As Guid = _DataFacade.NewModel("Manufacturing sources")
+	Public Sub FuelCalculatorFiguresAreStoredWithTwoGwpSets()
+		Dim model As Guid = NewModel("Manufacturing fuels")
+		Dim captions As New List(Of String)
 		Try
-			_DataFacade.Model_Update(model, Short.MinValue, Guid.Empty, Guid.Empty, 21, 310)
 			Dim source As Guid = Guid.NewGuid
-			_DataFacade.Emission_Save(model, "New Source", Guid.Empty, source, 0, 0)
-			Assert.Equal("", _DataFacade.Emission_Get(source).Rows(0)("EmissionType"))
-			_DataFacade.Emission_Save(model, "Boiler", LookupID("EMISSIONTYPE", "DIRECT"), source, 12.5D, 3D)
+			_DataFacade.Emission_Save(model, "Boiler", LookupID("EMISSIONTYPE", "DIRECT"), source, 0, 0)
+			Using answer As Timer = Answerer(captions, DialogResult.OK)
+				Assert.Equal("59.48", AddFuel(source, "Distillate fuel oil (diesel)", 800))
+				Assert.Equal("2.34", AddFuel(source, "Wood and wood waste", 1250))
+				Assert.Equal("0.12", AddFuel(source, "Natural gas", 1000, 0.12085D, 0.00005D, 0.00001D))
+				Assert.Empty(captions)
+
+				' A zero quantity is refused with its message and nothing is saved.
+				Using fuel As New FuelDetail With {.EmissionID = source}
+					fuel.Show()
+					CType(Member(fuel, "QuantityTextBox"), RadSpinEditor).Value = 0
+					Click(fuel, "SaveButton_Click")
+					Assert.True(fuel.Visible)
+				End Using
+				Assert.Equal(New List(Of String) From {"Error Saving Data"}, captions)
+			End Using
+
+			Dim fuels As DataTable = _DataFacade.EmissionFuel_GetList(source)
+			Assert.Equal(3, fuels.Rows.Count)
 			Dim row As DataRow = _DataFacade.Emission_GetList(model).Rows(0)
-			Assert.Equal("Boiler", row("SourceName"))
-			Assert.True(IsDBNull(row("SumFuelsBurned")))
-			Assert.Equal(12.5D, CDec(row("SumCO2Eq")))
-			Assert.Equal(12.5D, Total(model, "Direct", "SumCO2Eq"))
-			Assert.Equal("Direct", _DataFacade.Emission_Get(source).Rows(0)("EmissionType"))
+			Assert.Equal(3050D, CDec(row("SumFuelsBurned")))
+			Assert.Equal(61.94D, CDec(row("SumCO2Eq")))
+			Assert.Equal(140D, CDec(row("BiomassCO2eq")))
 
-			Dim gas As Guid = _DataFacade.EmissionFuel_Save(Guid.Empty, source, FuelID("Natural gas"), 1000, 56.1D, 0.001D, 0.0001D, 56.15D, 0)
-			Dim wood As Guid = _DataFacade.EmissionFuel_Save(Guid.Empty, source, FuelID("Wood and wood waste"), 500, 112D, 0.03D, 0.004D, 0.94D, 56D)
-			Assert.Equal(2, _DataFacade.EmissionFuel_GetList(source).Rows.Count)
-			row = _DataFacade.Emission_GetList(model).Rows(0)
-			Assert.Equal(1500D, CDec(row("SumFuelsBurned")))
-			Assert.Equal(57.09D, CDec(row("SumCO2Eq")))
-			Assert.Equal(56D, CDec(row("BiomassCO2eq")))
-			Assert.Equal(57.09D, Total(model, "Total", "SumCO2Eq"))
-			Assert.Equal(56D, Total(model, "Direct", "SumBiomassCO2Eq"))
-
-			_DataFacade.EmissionFuel_Save(gas, source, FuelID("Natural gas"), 2000, 56.1D, 0.001D, 0.0001D, 112.3D, 0)
-			Dim fuel As DataRow = _DataFacade.EmissionFuel_Get(gas).Rows(0)
-			Assert.Equal(2000D, CDec(fuel("Quantity")))
-			Assert.Equal(112.3D, CDec(fuel("CO2Eq")))
-			_DataFacade.EmissionFuel_Delete(wood)
-			row = _DataFacade.Emission_GetList(model).Rows(0)
-			Assert.Equal(112.3D, CDec(row("SumCO2Eq")))
-			Assert.Equal(0D, CDec(row("BiomassCO2eq")))
-
-			_DataFacade.DeleteEmission(source)
-			Assert.Equal(0, _DataFacade.Emission_GetList(model).Rows.Count)
-			Assert.Equal(0, _DataFacade.EmissionFuel_GetList(source).Rows.Count)
-			Assert.Equal(0D, Total(model, "Total", "SumCO2Eq"))
+			' With the other GWP set the calculator, opened on a saved fuel, works out the figure stored.
+			_DataFacade.Model_Update(model, Short.MinValue, Guid.Empty, Guid.Empty, 29.8D, 273)
+			Dim wood As Guid = CType(fuels.Select("FuelName = 'Wood and wood waste'")(0)("EmissionFuelID"), Guid)
+			Using fuel As New FuelDetail With {.EmissionID = source, .EmissionFuelID = wood}
+				fuel.Show()
+				Call0(fuel, "DoCalcs")
+				Assert.Equal("2.48", CType(Member(fuel, "CO2EqTextBox"), TextBox).Text)
+			End Using
+			Assert.Equal(2.48D, CDec(_DataFacade.EmissionFuel_Get(wood).Rows(0)("CO2Eq")))
+			Assert.Equal(62.09D, CDec(_DataFacade.EmissionFuelTotal_Get(model).Select("EmissionType = 'Direct'")(0)("SumCO2Eq")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
 
 	''' <summary>
-	''' Hand-computed, 800 GJ of diesel (74.1, 0.003, 0.0006 kg/GJ): 59.28 t CO2, 0.0024 t CH4, 0.00048 t N2O.
-	''' GWP 21/310: 59.28 + 0.0504 + 0.1488 = 59.4792, shown 59.48. GWP 29.8/273: 59.28 + 0.07152 + 0.13104 =
-	''' 59.48256, shown 59.48. 1250 GJ of wood (112, 0.03, 0.004): CH4 0.0375 t, N2O 0.005 t; 21/310: 0.7875 +
-	''' 1.55 = 2.3375, shown 2.34; 29.8/273: 1.1175 + 1.365 = 2.4825, shown 2.48; biomass CO2 140 t. A figure
-	''' halfway between, 125 GJ at 1 kg CO2/GJ = 0.125 t, is shown 0.12 as Decimal.Round gives it.
+	''' The fuel list of a source: a fuel edited from the list, then deleted, and the source follows.
 	''' </summary>
 	<Fact>
-	Public Sub FuelCO2EquivalentWithTwoGwpSets()
-		Dim model As Guid = _DataFacade.NewModel("Manufacturing GWP")
+	Public Sub FuelListEditsAndDeletesFuels()
+		Dim model As Guid = NewModel("Manufacturing fuel list")
+		Dim captions As New List(Of String)
 		Try
 			Dim source As Guid = Guid.NewGuid
-			_DataFacade.Emission_Save(model, "Kiln", LookupID("EMISSIONTYPE", "INDIRECT"), source, 0, 0)
-			Dim diesel As Guid = _DataFacade.EmissionFuel_Save(Guid.Empty, source, FuelID("Distillate fuel oil (diesel)"), 800, 74.1D, 0.003D, 0.0006D, 0, 0)
-			Dim wood As Guid = _DataFacade.EmissionFuel_Save(Guid.Empty, source, FuelID("Wood and wood waste"), 1250, 112D, 0.03D, 0.004D, 0, 0)
+			_DataFacade.Emission_Save(model, "Boiler", LookupID("EMISSIONTYPE", "DIRECT"), source, 0, 0)
+			Using answer As Timer = Answerer(captions, DialogResult.OK)
+				AddFuel(source, "Natural gas", 1000)
+				AddFuel(source, "Bituminous coal", 100)
+				Using list As New EmissionsManufacturingDetail With {.EmissionID = source}
+					list.Show()
+					Dim grid As RadGridView = Member(list, "CalculationGrid")
+					Assert.Equal(2, grid.Rows.Count)
+					Dim gas As Guid = CType(grid.Rows(0).Cells("EmissionFuelID").Value, Guid)
+					Using fuel As New FuelDetail With {.EmissionID = source, .EmissionFuelID = gas}
+						fuel.Show()
+						Assert.Equal(1000D, CType(Member(fuel, "QuantityTextBox"), RadSpinEditor).Value)
+						CType(Member(fuel, "QuantityTextBox"), RadSpinEditor).Value = 2000
+						Click(fuel, "SaveButton_Click")
+					End Using
+					Assert.Equal(2000D, CDec(_DataFacade.EmissionFuel_Get(gas).Rows(0)("Quantity")))
 
-			_DataFacade.Model_Update(model, Short.MinValue, Guid.Empty, Guid.Empty, 21, 310)
-			Assert.Equal(59.48D, CDec(_DataFacade.EmissionFuel_Get(diesel).Rows(0)("CO2Eq")))
-			Assert.Equal(2.34D, CDec(_DataFacade.EmissionFuel_Get(wood).Rows(0)("CO2Eq")))
-			Assert.Equal(140D, CDec(_DataFacade.EmissionFuel_Get(wood).Rows(0)("BiomassCO2Eq")))
-			Assert.Equal(61.82D, Total(model, "Indirect", "SumCO2Eq"))
-
-			_DataFacade.Model_Update(model, Short.MinValue, Guid.Empty, Guid.Empty, 29.8D, 273)
-			Assert.Equal(59.48D, CDec(_DataFacade.EmissionFuel_Get(diesel).Rows(0)("CO2Eq")))
-			Assert.Equal(2.48D, CDec(_DataFacade.EmissionFuel_Get(wood).Rows(0)("CO2Eq")))
-			Assert.Equal(61.96D, Total(model, "Indirect", "SumCO2Eq"))
-			Assert.Equal(0D, Total(model, "Direct", "SumCO2Eq"))
-
-			Dim halfway As Guid = _DataFacade.EmissionFuel_Save(Guid.Empty, source, FuelID("Natural gas"), 125, 1D, 0, 0, 0, 0)
-			Assert.Equal(Decimal.Round(0.125D, 2), CDec(_DataFacade.EmissionFuel_Get(halfway).Rows(0)("CO2Eq")))
+					Click(list, "DeleteChemicalMenu_Click")
+					Assert.Equal(1, grid.Rows.Count)
+					Assert.Equal("Bituminous coal", grid.Rows(0).Cells("FuelName").Value)
+				End Using
+			End Using
+			Assert.Empty(captions)
+			' 100 GJ of coal (94.6, 0.01, 0.0015) at 21/310: 9.46 + 0.021 + 0.0465 = 9.5275, shown 9.53.
+			Assert.Equal(9.53D, CDec(_DataFacade.Emission_GetList(model).Rows(0)("SumCO2Eq")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
 
 	<Fact>
-	Public Sub ImportsAndExportsAreAddedEditedDeletedAndNetted()
-		Dim model As Guid = _DataFacade.NewModel("Manufacturing imports")
+	Public Sub ImportsAndExportsAreAddedEditedAndDeleted()
+		Dim model As Guid = NewModel("Manufacturing gases")
+		Dim captions As New List(Of String)
 		Try
-			_DataFacade.InsertEmissionsImport(model, "New Emission", 0, LookupID("IMPEXPFLAG", "IMPORT"))
-			_DataFacade.InsertEmissionsImport(model, "New Emission", 0, LookupID("IMPEXPFLAG", "IMPORT"))
-			Dim rows As DataTable = _DataFacade.EmissionsImport(model)
-			Assert.Equal(2, rows.Rows.Count)
-			Dim import As Guid = CType(rows.Rows(0)("EmissionImportID"), Guid)
-			Dim export As Guid = CType(rows.Rows(1)("EmissionImportID"), Guid)
-			_DataFacade.UpdateEmissionsImport(import, "CO2 for precipitated calcium carbonate", 120D, LookupID("IMPEXPFLAG", "IMPORT"))
-			_DataFacade.UpdateEmissionsImport(export, "CO2 sold", 45D, LookupID("IMPEXPFLAG", "EXPORT"))
+			Using host As New Form(), answer As Timer = Answerer(captions, DialogResult.Yes)
+				Dim manufacturing As New EmissionsManufacturing With {.Dock = DockStyle.Fill}
+				host.Controls.Add(manufacturing)
+				host.Show()
+				CType(Member(manufacturing, "TabItem2"), TabItem).IsSelected = True
+				Click(manufacturing, "ToolStripMenuItem2_Click")
+				Click(manufacturing, "ToolStripMenuItem2_Click")
+				Dim gases As RadGridView = Member(manufacturing, "ImportsGrid")
+				Assert.Equal(2, gases.Rows.Count)
+				Assert.Equal(LookupID("IMPEXPFLAG", "IMPORT"), gases.Rows(1).Cells("ImportExport").Value)
 
-			Dim totals As DataTable = _DataFacade.EmissionsImportTotal(model)
-			Assert.Equal(120D, CDec(totals.Select("Type = 'Import'")(0)("SumOfFuel")))
-			Assert.Equal(45D, CDec(totals.Select("Type = 'Export'")(0)("SumOfFuel")))
-			Assert.Equal(75D, CDec(totals.Rows(totals.Rows.Count - 1)("SumOfFuel")))
-			Assert.Equal("Export", _DataFacade.EmissionsImport(model).Select("EmissionImportID = '" & export.ToString & "'")(0)("Type"))
+				gases.Rows(0).Cells("Quantity").Value = 120D
+				Click(manufacturing, "ImportsGrid_CellEndEdit", New GridViewCellEventArgs(gases.Rows(0), gases.Columns("Quantity"), 0, 3), gases)
+				gases.Rows(1).Cells("Description").Value = "CO2 sold"
+				gases.Rows(1).Cells("Quantity").Value = 45D
+				gases.Rows(1).Cells("ImportExport").Value = LookupID("IMPEXPFLAG", "EXPORT")
+				Click(manufacturing, "ImportsGrid_CellEndEdit", New GridViewCellEventArgs(gases.Rows(1), gases.Columns("ImportExport"), 1, 2), gases)
+				Dim summary As DataTable = CType(Member(manufacturing, "ImportsSummaryGrid"), RadGridView).DataSource
+				Assert.Equal(120D, CDec(summary.Select("Type = 'Import'")(0)("SumOfFuel")))
+				Assert.Equal(45D, CDec(summary.Select("Type = 'Export'")(0)("SumOfFuel")))
+				Assert.Equal(75D, CDec(summary.Rows(2)("SumOfFuel")))
 
-			_DataFacade.DeleteEmissionsImport(import)
-			Assert.Equal(1, _DataFacade.EmissionsImport(model).Rows.Count)
-			Assert.Equal(-45D, CDec(_DataFacade.EmissionsImportTotal(model).Rows(2)("SumOfFuel")))
+				Click(manufacturing, "ToolStripMenuItem3_Click")
+				Assert.Equal(1, gases.Rows.Count)
+				Assert.Equal("CO2 sold", gases.Rows(0).Cells("Description").Value)
+				Assert.Equal(New List(Of String) From {"Delete Record"}, captions)
+			End Using
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
+
+	''' <summary>
+	''' Adds a fuel as Add Fuel does, with the fuel's default factors or those given, and returns the CO2 eq.
+	''' the calculator shows before it saves.
+	''' </summary>
+	Private Function AddFuel(ByVal source As Guid, ByVal fuelName As String, ByVal quantity As Decimal, ByVal ParamArray factors() As Decimal) As String
+		Using fuel As New FuelDetail With {.EmissionID = source}
+			fuel.Show()
+			CType(Member(fuel, "FuelList"), ComboBox).SelectedValue = FuelID(fuelName)
+			If factors.Length = 3 Then
+				CType(Member(fuel, "CO2TextBox"), RadSpinEditor).Value = factors(0)
+				CType(Member(fuel, "CH4TextBox"), RadSpinEditor).Value = factors(1)
+				CType(Member(fuel, "N2OTextBox"), RadSpinEditor).Value = factors(2)
+			End If
+			CType(Member(fuel, "QuantityTextBox"), RadSpinEditor).Value = quantity
+			Dim shown As String = CType(Member(fuel, "CO2EqTextBox"), TextBox).Text
+			Click(fuel, "SaveButton_Click")
+			Dim saved As DataRow = _DataFacade.EmissionFuel_GetList(source).Select("FuelName = '" & fuelName & "'")(0)
+			Assert.Equal(CDec(shown), CDec(saved("CO2Eq")))
+			Return shown
+		End Using
+	End Function
+
+#Region " Screen helpers "
+
+	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+	End Function
+
+	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
+		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {If(sender, owner), If(args, EventArgs.Empty)})
+	End Sub
+
+	Private Shared Sub Call0(ByVal owner As Object, ByVal method As String)
+		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, Nothing)
+	End Sub
+
+	''' <summary>
+	''' Answers every message box as a user would, keeping its title: Yes/No boxes with the answer given.
+	''' </summary>
+	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As DialogResult) As Timer
+		Dim closer As New Timer With {.Interval = 200}
+		AddHandler closer.Tick, Sub()
+			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+				If open.Modal Then
+					captions.Add(open.Text)
+					open.DialogResult = answer
+					open.Close()
+				End If
+			Next
+		End Sub
+		closer.Start()
+		Return closer
+	End Function
+
+#End Region
 
 End Class

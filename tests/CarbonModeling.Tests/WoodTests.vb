@@ -1,6 +1,11 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports CarbonModeling
+Imports Telerik.WinControls.UI
+
 ''' <summary>
-''' Element 4, Wood production: the sources of the Wood tab and the wood production calculator's
-''' figures, through the data layer as the program calls it.
+''' Element 4, Wood production: the Wood tab's sources and the wood production calculator, through the
+''' screens as the program opens them, and the totals the summary reads.
 ''' </summary>
 Public Class WoodTests
 
@@ -10,6 +15,12 @@ Public Class WoodTests
 		Return CType(_DataFacade.GetLookups(False, typeCode, code).Rows(0)("LookupID"), Guid)
 	End Function
 
+	Private Function NewModel(ByVal name As String) As Guid
+		Utility.ModelID = _DataFacade.NewModel(name)
+		_DataFacade.Model_Update(Utility.ModelID, Short.MinValue, Guid.Empty, Guid.Empty, 21, 310)
+		Return Utility.ModelID
+	End Function
+
 	Private Function NewSource(ByVal model As Guid, ByVal fiberType As String, ByVal source As String, ByVal ownership As String) As Guid
 		_DataFacade.FiberProduction_Insert(LookupID("FIBERTYPE", fiberType), source, LookupID("OWNERSHIP", ownership), 0, 0, 0, 0, 0, model)
 		Dim ds As DataSet = _DataFacade.FiberProduction_Select(Guid.Empty, model)
@@ -17,108 +28,201 @@ Public Class WoodTests
 		Return CType(ds.Tables(table).Select("Source = '" & source & "'")(0)("FiberProductionID"), Guid)
 	End Function
 
+	Private Function Source(ByVal id As Guid) As DataRow
+		Return _DataFacade.FiberProduction_Select(id, Guid.Empty).Tables(0).Rows(0)
+	End Function
+
 	<Fact>
-	Public Sub SourcesAreListedTotalledByOwnershipAndDeleted()
-		Dim model As Guid = _DataFacade.NewModel("Wood sources")
+	Public Sub WoodTabAddsEditsTotalsAndDeletesSources()
+		Dim model As Guid = NewModel("Wood tab")
+		Dim captions As New List(Of String)
 		Try
-			Dim owned As Guid = NewSource(model, "VIRGIN", "Own forest", "OWNED")
-			Dim bought As Guid = NewSource(model, "VIRGIN", "Bought logs", "OTHER")
-			Dim recovered As Guid = NewSource(model, "RECOVERED", "Old paper", "OWNED")
-			_DataFacade.FiberProduction_Update(owned, Guid.Empty, FossilFuelEmissions:=1.5D, FireEmissions:=2D, ChemicalEmissions:=0.5D)
-			_DataFacade.FiberProduction_Update(bought, Guid.Empty, "Purchased logs", FossilFuelEmissions:=3D)
-			_DataFacade.FiberProduction_Update(recovered, Guid.Empty, Quantity:=200D, EmissionFactor:=0.05D)
+			Using host As New Form(), answer As Timer = Answerer(captions, DialogResult.Yes)
+				Dim wood As New WoodProduction With {.Dock = DockStyle.Fill}
+				host.Controls.Add(wood)
+				host.Show()
+				Click(wood, "NewVirginWoodMenuItem_Click")
+				Click(wood, "NewRecoveredFiberMenuItem_Click")
+				Dim virgin As RadGridView = Member(wood, "VirginWoodGrid")
+				Dim recovered As RadGridView = Member(wood, "RecoveredFiberGrid")
+				Assert.Equal(1, virgin.Rows.Count)
+				Assert.Equal("New Source", virgin.Rows(0).Cells("Source").Value)
 
-			Dim ds As DataSet = _DataFacade.FiberProduction_Select(Guid.Empty, model)
-			Assert.Equal(2, ds.Tables("VirginWood").Rows.Count)
-			Assert.Equal(1, ds.Tables("RecoveredFiber").Rows.Count)
-			Assert.Equal(0, ds.Tables("NonWoodFiber").Rows.Count)
-			Assert.Equal("Purchased logs", ds.Tables("VirginWood").Select("FiberProductionID = '" & bought.ToString & "'")(0)("Source"))
-			Assert.Equal(4D, CDec(ds.Tables("VirginWoodTotals").Select("SortOrder = 0")(0)("TotalEmissions")))
-			Assert.Equal(3D, CDec(ds.Tables("VirginWoodTotals").Select("SortOrder = 1")(0)("TotalEmissions")))
-			' Recovered fiber is one indirect total: quantity times its factor.
-			Assert.Equal(10D, CDec(ds.Tables("RecoveredFiberTotals").Rows(0)("TotalEmissions")))
-			Assert.Equal(0D, CDec(ds.Tables("NonWoodFiberTotals").Select("SortOrder = 0")(0)("TotalEmissions")))
+				Edit(wood, "VirginWoodGrid_CellEndEdit", virgin, "Quantity", 1000D)
+				Edit(wood, "VirginWoodGrid_CellEndEdit", virgin, "FossilFuelEmissions", 2D)
+				Edit(wood, "FiberGrid_CellEndEdit", recovered, "Quantity", 200D)
+				Edit(wood, "FiberGrid_CellEndEdit", recovered, "EmissionFactor", 0.05D)
+				Edit(wood, "FiberGrid_CellEndEdit", recovered, "Ownership", LookupID("OWNERSHIP", "OTHER"))
+				Dim totals As DataTable = CType(Member(wood, "VirginWoodTotalsGrid"), RadGridView).DataSource
+				Assert.Equal(2D, CDec(totals.Select("SortOrder = 0")(0)("TotalEmissions")))
+				' Recovered fiber is counted whole as indirect, whatever its ownership.
+				Assert.Equal(10D, CDec(CType(Member(wood, "RecoveredFiberTotalsGrid"), RadGridView).DataSource.Rows(0)("TotalEmissions")))
 
-			_DataFacade.FiberProduction_Delete(bought)
-			ds = _DataFacade.FiberProduction_Select(Guid.Empty, model)
-			Assert.Equal(1, ds.Tables("VirginWood").Rows.Count)
-			Assert.Equal(0D, CDec(ds.Tables("VirginWoodTotals").Select("SortOrder = 1")(0)("TotalEmissions")))
+				' A management intensity gives fixed figures per cubic meter: fuel 15 kg, fire and chemicals 5 kg
+				' at medium intensity; the blank one brings the figure typed in back.
+				Edit(wood, "VirginWoodGrid_CellEndEdit", virgin, "IntensityID", LookupID("INTENSITY", "MEDIUM"))
+				Assert.Equal(25D, CDec(virgin.Rows(0).Cells("TotalEmissions").Value))
+				Edit(wood, "VirginWoodGrid_CellEndEdit", virgin, "IntensityID", Guid.Empty)
+				Assert.Equal(2D, CDec(virgin.Rows(0).Cells("TotalEmissions").Value))
+
+				CType(Member(wood, "VirginWoodTab"), TabItem).IsSelected = True
+				Click(wood, "DeleteSourceMenuItem_Click")
+				Assert.Equal(0, virgin.Rows.Count)
+				Assert.Equal(1, recovered.Rows.Count)
+				Assert.Contains("Delete Record", captions)
+				Assert.DoesNotContain("FICAT", captions)
+			End Using
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
 
 	''' <summary>
-	''' Hand-computed: fuel 2 L x 2.7 + 0.5 L x 2.3 = 6.55 kg/m3, x 1000 m3 = 6.55 t. Fire: 1000 m3 x 0.5 t/m3
-	''' = 500 t, / 0.625 - 500 = 300 t of other biomass, x 0.2 = 60 t burned; CH4 4.7 kg/t x 60 = 282 kg x 21 =
-	''' 5922 kg, N2O 0.26 x 60 = 15.6 kg x 310 = 4836 kg, 10.758 t. Chemical: 100 kg x 4 kg/kg = 0.4 t.
+	''' Hand-computed, 1000 m3 at GWP 21/310. Fuel: 2 L x 2.7 + 0.5 L x 2.3 = 6.55 kg/m3, 6.55 t/yr. Fire: 1000 m3
+	''' x 0.5 t/m3 = 500 t, / 0.625 - 500 = 300 t of other biomass, x 0.2 = 60 t burned; extra-tropical forest
+	''' CH4 4.7 kg/t x 60 = 282 kg x 21 = 5922 kg, N2O 0.26 x 60 = 15.6 kg x 310 = 4836 kg: 10.758 t. Chemical:
+	''' 100 kg of nitrogen fertilizer x 4 kg/kg = 0.4 t. Total 17.708 t.
 	''' </summary>
 	<Fact>
 	Public Sub CalculatorFuelFireAndChemicalFigures()
-		Dim model As Guid = _DataFacade.NewModel("Wood calculator")
+		Dim model As Guid = NewModel("Wood calculator")
+		Dim captions As New List(Of String)
 		Try
-			_DataFacade.Model_Update(model, Short.MinValue, Guid.Empty, Guid.Empty, 21, 310)
 			Dim id As Guid = NewSource(model, "VIRGIN", "Forest", "OWNED")
 			_DataFacade.FiberProduction_Update(id, Guid.Empty, "", 1000D)
-			_DataFacade.FiberProduction_Update(id, Guid.Empty, "", -1, -1, -1, -1, -1, -1, TriState.True, "")
-			_DataFacade.FiberProductionFuel_Update(id, 2D, 0.5D, 2.7D, 2.3D)
-			_DataFacade.FiberProductionFire_Update(id, LookupID("FIBERBURNTYPE", "EXTRATROPICAL"), 0.5D, 0.625D, 0.2D, 4.7D, 0.26D)
-			_DataFacade.FiberProductionChemical_Save(Guid.Empty, id, Guid.Empty, 0, -1)
-			Dim chemical As DataRow = _DataFacade.FiberProductionChemical_Select(Guid.Empty, id).Rows(0)
-			Dim nitrogen As DataRow = _DataFacade.Chemical_Lookup(Guid.Empty, LookupID("CHEMICALTYPE", "FOREST")).Select("ChemicalName LIKE 'Nitrogen*'")(0)
-			_DataFacade.FiberProductionChemical_Save(CType(chemical("FiberProductionChemicalID"), Guid), id, CType(nitrogen("ChemicalLookupID"), Guid), 100D, -1)
+			Using calculator As New WoodProdutionCalculator(id), answer As Timer = Answerer(captions, DialogResult.Yes)
+				calculator.Show()
+				Dim fuel As RadGridView = Member(calculator, "FuelGrid")
+				SetCells(fuel, 2D, 0.5D, 2.7D, 2.3D)
+				Click(calculator, "FuelGrid_CellEndEdit", New GridViewCellEventArgs(fuel.Rows(0), fuel.Columns("UserValue"), 0, 2))
+				Assert.Equal(6.55D, CDec(fuel.Rows(4).Cells("UserValue").Value))
+				Assert.Equal(6.55D, CDec(fuel.Rows(5).Cells("UserValue").Value))
 
-			Dim row As DataRow = _DataFacade.FiberProduction_Select(id, Guid.Empty).Tables(0).Rows(0)
-			Assert.Equal(6.55D, CDec(row("FuelEmissionsPerUnit")))
-			Assert.Equal(6.55D, CDec(row("FuelEmissionCO2eq")))
-			Assert.Equal(500D, CDec(row("FireTonnesHarvested")))
-			Assert.Equal(300D, CDec(row("FireTonnesBiomass")))
-			Assert.Equal(60D, CDec(row("FireTonnesBurned")))
-			Assert.Equal(282D, CDec(row("FireEmissionGHGCH4")))
-			Assert.Equal(5922D, CDec(row("FireEmissionEqCH4")))
-			Assert.Equal(4836D, CDec(row("FireEmissionEqN2O")))
-			Assert.Equal(10.758D, CDec(row("FireTotalEmissions")))
-			chemical = _DataFacade.FiberProductionChemical_Select(Guid.Empty, id).Rows(0)
-			Assert.Equal(4D, CDec(chemical("UpstreamEmissions")))
-			Assert.Equal(0.4D, CDec(chemical("EmissionsCO2Eq")))
-			' With the calculator in use its figures are the source's emissions.
+				CType(Member(calculator, "BurnTypeComboBox"), ComboBox).SelectedValue = LookupID("FIBERBURNTYPE", "EXTRATROPICAL")
+				Dim fire As RadGridView = Member(calculator, "FireGrid")
+				fire.Rows(1).Cells("UserValue").Value = 0.5D
+				fire.Rows(3).Cells("UserValue").Value = 0.625D
+				fire.Rows(5).Cells("UserValue").Value = 0.2D
+				Click(calculator, "FireGrid_CellEndEdit", New GridViewCellEventArgs(fire.Rows(5), fire.Columns("UserValue"), 5, 2))
+				Assert.Equal(60D, CDec(fire.Rows(6).Cells("UserValue").Value))
+				Dim ghg As RadGridView = Member(calculator, "GHGGrid")
+				Assert.Equal(4.7D, CDec(ghg.Rows(0).Cells("DefaultValue").Value))
+				Assert.Equal(5922D, CDec(ghg.Rows(2).Cells("DefaultValue").Value))
+				Assert.Equal(4836D, CDec(ghg.Rows(2).Cells("UserValue").Value))
+				Assert.Equal(10.758D, CDec(ghg.Rows(3).Cells("Total").Value))
+
+				CType(Member(calculator, "Step3"), TabItem).IsSelected = True
+				Click(calculator, "AddChemicalMenu_Click")
+				Dim chemical As RadGridView = Member(calculator, "ChemicalGrid")
+				Dim nitrogen As DataRow = _DataFacade.Chemical_Lookup(Guid.Empty, LookupID("CHEMICALTYPE", "FOREST")).Select("ChemicalName LIKE 'Nitrogen*'")(0)
+				chemical.Rows(0).Cells("Chemical").Value = nitrogen("ChemicalLookupID")
+				Click(calculator, "ChemicalGrid_CellEndEdit", New GridViewCellEventArgs(chemical.Rows(0), chemical.Columns("Chemical"), 0, 0))
+				Assert.Equal(4D, CDec(chemical.Rows(0).Cells("UpstreamEmissions").Value))
+				chemical.Rows(0).Cells("Quantity").Value = 100D
+				Click(calculator, "ChemicalGrid_CellEndEdit", New GridViewCellEventArgs(chemical.Rows(0), chemical.Columns("Quantity"), 0, 2))
+				Assert.Equal(0.4D, CDec(chemical.Rows(0).Cells("EmissionsCO2Eq").Value))
+				Assert.Equal(17.708D, CDec(CType(Member(calculator, "TotalEmissionsLabel"), Label).Text))
+
+				calculator.Close()
+			End Using
+			Assert.Equal(New List(Of String) From {"Use Calculator?"}, captions)
+			Dim row As DataRow = Source(id)
 			Assert.Equal(6.55D, CDec(row("FossilFuelEmissions")))
 			Assert.Equal(10.758D, CDec(row("FireEmissions")))
 			Assert.Equal(0.4D, CDec(row("ChemicalEmissions")))
-			Assert.Equal(17.708D, CDec(row("TotalEmissions")))
-
-			_DataFacade.FiberProductionChemical_Delete(CType(chemical("FiberProductionChemicalID"), Guid))
-			Assert.Equal(0, _DataFacade.FiberProductionChemical_Select(Guid.Empty, id).Rows.Count)
-			Assert.Equal(17.308D, CDec(_DataFacade.FiberProduction_Select(id, Guid.Empty).Tables(0).Rows(0)("TotalEmissions")))
+			Assert.Equal(17.708D, CDec(_DataFacade.FiberProduction_Select(Guid.Empty, model).Tables("VirginWoodTotals").Select("SortOrder = 0")(0)("TotalEmissions")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
 
 	''' <summary>
-	''' A management intensity gives fixed figures per cubic meter: fuel 15 kg, fire and chemicals 5 kg
-	''' at medium intensity; clearing it brings the figures typed in back.
+	''' Closing the calculator with Yes keeps its figures; with No the figures the source had when it was
+	''' opened come back, here a management intensity's.
 	''' </summary>
 	<Fact>
-	Public Sub ManagementIntensityOverridesTypedFigures()
-		Dim model As Guid = _DataFacade.NewModel("Wood intensity")
+	Public Sub CalculatorClosingYesKeepsNoRestores()
+		Dim model As Guid = NewModel("Wood restore")
 		Try
 			Dim id As Guid = NewSource(model, "VIRGIN", "Forest", "OWNED")
-			_DataFacade.FiberProduction_Update(id, Guid.Empty, "", 2000D, 1D, 1D, 1D)
-			_DataFacade.FiberProduction_Update(id, Guid.Empty, intensityID:=LookupID("INTENSITY", "MEDIUM").ToString)
-			Dim row As DataRow = _DataFacade.FiberProduction_Select(id, Guid.Empty).Tables(0).Rows(0)
-			Assert.Equal("Medium Management Intensity", row("FuelIntensity"))
-			Assert.Equal(30D, CDec(row("FossilFuelEmissions")))
-			Assert.Equal(10D, CDec(row("FireEmissions")))
-			Assert.Equal(50D, CDec(row("TotalEmissions")))
+			_DataFacade.FiberProduction_Update(id, Guid.Empty, "", 1000D, intensityID:=LookupID("INTENSITY", "HIGH").ToString)
+			Assert.Equal(35D, CDec(Source(id)("TotalEmissions")))
 
-			_DataFacade.FiberProduction_Update(id, Guid.Empty, intensityID:=Guid.Empty.ToString)
-			row = _DataFacade.FiberProduction_Select(id, Guid.Empty).Tables(0).Rows(0)
+			Calculate(id, DialogResult.No, 4D)
+			Dim row As DataRow = Source(id)
+			Assert.Equal(35D, CDec(row("TotalEmissions")))
+			Assert.Equal(LookupID("INTENSITY", "HIGH"), row("IntensityID"))
+
+			Calculate(id, DialogResult.Yes, 4D)
+			row = Source(id)
+			Assert.Equal(10.8D, CDec(row("TotalEmissions")))
 			Assert.Equal(Guid.Empty, row("IntensityID"))
-			Assert.Equal(3D, CDec(row("TotalEmissions")))
+
+			Calculate(id, DialogResult.No, 1D)
+			Assert.Equal(10.8D, CDec(Source(id)("TotalEmissions")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
+
+	''' <summary>
+	''' Opens the calculator, enters a diesel amount (2.7 kg CO2/L) and closes it with the answer given.
+	''' </summary>
+	Private Sub Calculate(ByVal id As Guid, ByVal closing As DialogResult, ByVal diesel As Decimal)
+		Dim captions As New List(Of String)
+		Using calculator As New WoodProdutionCalculator(id), answer As Timer = Answerer(captions, closing)
+			calculator.Show()
+			Dim fuel As RadGridView = Member(calculator, "FuelGrid")
+			SetCells(fuel, diesel, 0, 2.7D, 0)
+			Click(calculator, "FuelGrid_CellEndEdit", New GridViewCellEventArgs(fuel.Rows(0), fuel.Columns("UserValue"), 0, 2))
+			Assert.Equal(diesel * 2.7D, CDec(fuel.Rows(5).Cells("UserValue").Value))
+			calculator.Close()
+		End Using
+		Assert.Equal(New List(Of String) From {"Use Calculator?"}, captions)
+	End Sub
+
+#Region " Screen helpers "
+
+	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+	End Function
+
+	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
+		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {If(sender, owner), If(args, EventArgs.Empty)})
+	End Sub
+
+	''' <summary>
+	''' Enters a value in the first row of a grid, as a cell edit does, and runs the grid's CellEndEdit handler.
+	''' </summary>
+	Private Shared Sub Edit(ByVal owner As Object, ByVal handler As String, ByVal grid As RadGridView, ByVal column As String, ByVal value As Object)
+		grid.Rows(0).Cells(column).Value = value
+		Click(owner, handler, New GridViewCellEventArgs(grid.Rows(0), grid.Columns(column), 0, grid.Columns(column).Index), grid)
+	End Sub
+
+	Private Shared Sub SetCells(ByVal grid As RadGridView, ByVal ParamArray values() As Decimal)
+		For index As Integer = 0 To values.Length - 1
+			grid.Rows(index).Cells("UserValue").Value = values(index)
+		Next
+	End Sub
+
+	''' <summary>
+	''' Answers every message box as a user would, keeping its title: Yes/No boxes with the answer given.
+	''' </summary>
+	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As DialogResult) As Timer
+		Dim closer As New Timer With {.Interval = 200}
+		AddHandler closer.Tick, Sub()
+			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+				If open.Modal Then
+					captions.Add(open.Text)
+					open.DialogResult = answer
+					open.Close()
+				End If
+			Next
+		End Sub
+		closer.Start()
+		Return closer
+	End Function
+
+#End Region
 
 End Class
