@@ -84,7 +84,7 @@ Public Class ElementIntroduction
         End Select
     End Sub
 
-    Private Sub ElementIntroduction_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ClientSizeChanged
+    Private Sub ElementIntroduction_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ClientSizeChanged, Me.VisibleChanged
         ResizeControl()
     End Sub
 

@@ -241,13 +241,11 @@ Public Module Utility
         End If
 
         Dim data As String = File.ReadAllText(fileName)
-        Utility.FileName = fileName
-
-        _FileModelID = Guid.Empty
         Dim document As New XmlDocument
         document.LoadXml(data)
         Dim idNode As XmlNode = document.SelectSingleNode("/FPSCModel/Table[@Name='Model']/table/row/ModelID")
-        If idNode IsNot Nothing Then _FileModelID = New Guid(idNode.InnerText)
+        _FileModelID = If(idNode Is Nothing, Guid.Empty, New Guid(idNode.InnerText))
+        Utility.FileName = fileName
 
         Return data
     End Function
@@ -472,24 +470,23 @@ Public Module Utility
     End Sub
 
     Private Sub WriteSpreadsheet(ByVal summary As DataTable, ByVal fileName As String)
-        Dim settings As New XmlWriterSettings With {.Indent = True}
         Const SheetNamespace As String = "urn:schemas-microsoft-com:office:spreadsheet"
-        Using writer As XmlWriter = XmlWriter.Create(fileName, settings)
+        Using writer As XmlWriter = XmlWriter.Create(fileName)
             writer.WriteProcessingInstruction("mso-application", "progid=""Excel.Sheet""")
-            writer.WriteStartElement("Workbook", SheetNamespace)
+            writer.WriteStartElement(String.Empty, "Workbook", SheetNamespace)
             writer.WriteAttributeString("xmlns", "ss", Nothing, SheetNamespace)
-            writer.WriteStartElement("Worksheet", SheetNamespace)
+            writer.WriteStartElement(String.Empty, "Worksheet", SheetNamespace)
             writer.WriteAttributeString("ss", "Name", SheetNamespace, "Summary")
-            writer.WriteStartElement("Table", SheetNamespace)
+            writer.WriteStartElement(String.Empty, "Table", SheetNamespace)
 
-            writer.WriteStartElement("Row", SheetNamespace)
+            writer.WriteStartElement(String.Empty, "Row", SheetNamespace)
             For Each column As DataColumn In summary.Columns
                 WriteCell(writer, column.ColumnName)
             Next
             writer.WriteEndElement()
 
             For Each row As DataRow In summary.Rows
-                writer.WriteStartElement("Row", SheetNamespace)
+                writer.WriteStartElement(String.Empty, "Row", SheetNamespace)
                 For Each column As DataColumn In summary.Columns
                     WriteCell(writer, row(column))
                 Next
@@ -506,8 +503,8 @@ Public Module Utility
         Const SheetNamespace As String = "urn:schemas-microsoft-com:office:spreadsheet"
         Dim text As String = If(IsDBNull(value), String.Empty, value.ToString)
         Dim number As Decimal
-        writer.WriteStartElement("Cell", SheetNamespace)
-        writer.WriteStartElement("Data", SheetNamespace)
+        writer.WriteStartElement(String.Empty, "Cell", SheetNamespace)
+        writer.WriteStartElement(String.Empty, "Data", SheetNamespace)
         If Decimal.TryParse(text, NumberStyles.Number, CultureInfo.CurrentCulture, number) Then
             writer.WriteAttributeString("ss", "Type", SheetNamespace, "Number")
             writer.WriteString(number.ToString(CultureInfo.InvariantCulture))

@@ -10,13 +10,22 @@
 --    DEFERRABLE INITIALLY DEFERRED so that an import may insert in any order.
 
 CREATE TABLE "Lookup" (
-	"LookupID" uuid PRIMARY KEY DEFAULT gen_random_uuid(),
+	"LookupID" uuid PRIMARY KEY,
 	"TypeCode" varchar(50) NOT NULL,
 	"Code" varchar(50) NOT NULL,
 	"Description" varchar(255) NOT NULL,
 	"Information" text,
 	"SortOrder" int NOT NULL DEFAULT 0
 );
+
+-- A lookup inserted without a key gets one made from its type and code, the same in every database, so
+-- that model files hold keys that any copy of the database knows.
+CREATE FUNCTION LookupKey() RETURNS trigger LANGUAGE plpgsql AS $$
+BEGIN
+	NEW."LookupID" := COALESCE(NEW."LookupID", md5(NEW."TypeCode" || '.' || NEW."Code")::uuid);
+	RETURN NEW;
+END $$;
+CREATE TRIGGER "LookupKey" BEFORE INSERT ON "Lookup" FOR EACH ROW EXECUTE FUNCTION LookupKey();
 
 CREATE TABLE "Model" (
 	"ModelID" uuid PRIMARY KEY,

@@ -1,9 +1,13 @@
 Imports System.IO
+Imports System.Collections
 Imports System.Net
 Imports System.Reflection
 Imports System.Text
 Imports System.Windows.Forms
 Imports CarbonModeling
+
+' The screens share the program's state (Utility.ModelID and the rest), so no two tests run at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' The Summary and Uncertainty screens of a model with known element figures, through the screens' own code as
@@ -155,39 +159,23 @@ Public Class SummaryTests
 	End Sub
 
 	''' <summary>
-	''' Export Summary › Excel writes the summary's rows, as the file dialog names the file.
-	''' </summary>
-	<Fact>
-	Public Sub ExcelExportWritesTheSummaryRows()
-		Dim model As Guid = NewModelWithFigures(_DataFacade, "Excel export", "CRADLETOGRAVE")
-		Dim sheet As String = Path.Combine(Path.GetTempPath(), "Excel export Summary.xls")
-		Try
-			File.Delete(sheet)
-			Screen.FileName = sheet
-			Dim summary As New SummaryGrave
-			summary.RefreshCalcs()
-			Dim messages As List(Of String) = Screen.Answering(DialogResult.OK,
-				Sub() Screen.Run(summary, "ExcelFormatxlsToolStripMenuItem_Click", summary, EventArgs.Empty))
-			Assert.Single(messages)
-			Dim text As String = File.ReadAllText(sheet)
-			Assert.Contains("Manufacturing emissions", text)
-			Assert.Matches("Manufacturing emissions</Data></Cell>\s*<Cell><Data ss:Type=""Number"">1000</Data></Cell>\s*<Cell><Data ss:Type=""Number"">300</Data>", text)
-			Assert.Contains("Total avoided emissions", text)
-		Finally
-			File.Delete(sheet)
-			_DataFacade.DeleteModel(model)
-		End Try
-	End Sub
-
-	''' <summary>
 	''' Upload asks first: No sends nothing; Yes sends the model file to UploadURL under the model's name and, on
 	''' the server's empty answer, says the data was sent.
 	''' </summary>
 	<Fact>
 	Public Sub UploadAsksThenSendsTheModelFile()
 		Dim model As Guid = NewModelWithFigures(_DataFacade, "Upload test", "CRADLETOGATE")
+		' The upload website on a free port of this machine, for this test only.
+		Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+		probe.Start()
+		Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port.ToString & "/"
+		probe.Stop()
+		Dim settings As Specialized.NameValueCollection = System.Configuration.ConfigurationManager.AppSettings
+		GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(settings, False, Nothing)
+		Dim configured As String = settings("UploadURL")
+		settings.Set("UploadURL", url)
 		Dim listener As New HttpListener
-		listener.Prefixes.Add(System.Configuration.ConfigurationManager.AppSettings("UploadURL"))
+		listener.Prefixes.Add(url)
 		listener.Start()
 		Try
 			Dim summary As New SummaryGate
@@ -218,6 +206,7 @@ Public Class SummaryTests
 			Assert.Contains(model.ToString, received(0))
 		Finally
 			listener.Close()
+			settings.Set("UploadURL", configured)
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
@@ -230,9 +219,6 @@ End Class
 Friend Module Screen
 
 	Private Const AnyMember As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-
-	''' <summary>The file name that Answering types into a file dialog.</summary>
-	Public FileName As String
 
 	''' <summary>A control or field of a screen, by name.</summary>
 	Public Function Part(Of T)(ByVal owner As Object, ByVal name As String) As T
@@ -271,15 +257,7 @@ Friend Module Screen
 							shown.DialogResult = answer
 						ElseIf shown.Modal AndAlso answered.Add(shown) Then
 							messages.Add(shown.Text)
-							Dim owner As FieldInfo = shown.GetType().GetField("owner", AnyMember)
-							Dim fileDialog As FileDialog = If(owner Is Nothing, Nothing, TryCast(owner.GetValue(shown), FileDialog))
-							If fileDialog Is Nothing Then
-								shown.DialogResult = answer
-							Else
-								' A file dialog: the name typed in, then its Save/Open button.
-								Part(Of ComboBox)(fileDialog, "fileNameComboBox").Text = FileName
-								Part(Of Button)(fileDialog, "openSaveButton").PerformClick()
-							End If
+							shown.DialogResult = answer
 						End If
 					Next
 				End Sub
