@@ -237,6 +237,13 @@ Public Class EmissionsManufacturing
         LoadGrids()
     End Sub
 
+    ''' <summary>
+    ''' The main window refreshes the tab's control when the tab is clicked.
+    ''' </summary>
+    Public Overrides Sub Refresh()
+        RefreshCalcs()
+    End Sub
+
 
     Private Sub LoadGrids()
         Dim EmissionsEmissions As New Telerik.WinControls.UI.GridViewComboBoxColumn

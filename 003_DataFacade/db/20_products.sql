@@ -337,7 +337,9 @@ FROM (VALUES
 	('Biomass fuels', 'Biomass fuels', 'Biomass Energy Product', 'Wood pellets, chips and other products burned for energy; no end-of-life fate.', 0.50, 0.01, 0.00, 0.10, 0.000, 0.30, 20, 1)
 ) v(s, g, d, i, c, h, ps, ox, q, tc, nf, n);
 
--- Help texts of the product dialog (found by their codes).
+-- Help texts of the product dialog: the waste generation rate by its code, each grade by its own key.
 INSERT INTO "Lookup" ("TypeCode", "Code", "Description", "Information", "SortOrder") VALUES
-	('HELP', 'WASTEGENRATE', 'Manufacturing waste generation rate', 'Dry tonnes of wastewater treatment plant solids generated per dry tonne of this product. The default is typical of the product grade; use mill data where you have it.', 1),
-	('HELP', 'ProductGrade', 'Product grade', 'The defaults of the grade chosen are filled in: biomass carbon content, half-life in use, landfill behaviour and manufacturing wastes. Change any value that your own data give better.', 2);
+	('HELP', 'WASTEGENRATE', 'Manufacturing waste generation rate', 'Dry tonnes of wastewater treatment plant solids generated per dry tonne of this product. The default is typical of the product grade; use mill data where you have it.', 1);
+INSERT INTO "Lookup" ("LookupID", "TypeCode", "Code", "Description", "Information", "SortOrder")
+SELECT g."ProductGradeID", 'PRODUCTGRADE', 'ProductGrade', g."Description", g."Information" || ' The grade''s defaults are filled in; change any value that your own data give better.', g."SortOrder"
+FROM "ProductGrade" g;

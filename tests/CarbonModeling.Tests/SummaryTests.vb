@@ -6,9 +6,6 @@ Imports System.Text
 Imports System.Windows.Forms
 Imports CarbonModeling
 
-' The screens share the program's state (Utility.ModelID and the rest), so no two tests run at once.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The Summary and Uncertainty screens of a model with known element figures, through the screens' own code as
 ''' the program runs it (the menu handlers included, their message boxes answered).
