@@ -140,6 +140,8 @@ Namespace Microsoft.Practices.EnterpriseLibrary.Data
 			parameter.DbType = dbType
 			parameter.Direction = direction
 			If size > 0 Then parameter.Size = size
+			' A Boolean parameter may be given a TriState or another enumeration value.
+			If dbType = DbType.Boolean AndAlso TypeOf value Is [Enum] Then value = Convert.ToBoolean(value)
 			parameter.Value = If(value Is Nothing, DBNull.Value, value)
 			command.Parameters.Add(parameter)
 		End Sub

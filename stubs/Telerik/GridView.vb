@@ -751,7 +751,11 @@ Namespace Telerik.WinControls.UI
 		End Function
 
 		Friend Sub ClearRows()
-			If _OwnTable IsNot Nothing Then
+			If _OwnTable IsNot Nothing AndAlso _EventDepth > 0 AndAlso IsHandleCreated Then
+				' Inside the grid's own event: a fresh table, so that the grid is not emptied under itself.
+				_OwnTable = _OwnTable.Clone()
+				Bind(_OwnTable.DefaultView)
+			ElseIf _OwnTable IsNot Nothing Then
 				_OwnTable.Rows.Clear()
 				_RowCache.Clear()
 			ElseIf _DataSource IsNot Nothing Then
