@@ -334,6 +334,10 @@ Public Class ModelOutline
 
             ' Get the plant info to fill the wood processeing data if it has been collected and not put into the wood table
             GetModelInformation()
+            ' The name and boundary just entered are shown as the project information menu shows them.
+            SetProjectText()
+            PreloadControls()
+            RefreshGWPTabs()
 
         Catch ex As Exception
             handleError(ex, "Menu New Click")

@@ -520,7 +520,7 @@ Partial Public Class SummaryGate
 
         For Each mRow As DataRow In NoteTable.Rows
             'Need to look at each note - look at the element name. Use a case statement to figure out which note is missing.
-            NotePresent = CType(mRow.Item("Note").ToString.Length.Equals(0), Boolean)
+            NotePresent = CType(mRow.Item("Note").ToString.Length.Equals(0), Boolean) AndAlso Not mRow.Item("Element").Equals(Utility.Elements.Summary.ToString)
             If AllNotesPresent And NotePresent Then
                 AllNotesPresent = False ' One note is empty so all notes can't be entered
             End If

@@ -647,8 +647,27 @@ Namespace Telerik.WinControls.UI
 			RaiseEvent DataBindingComplete(Me, New GridViewBindingCompleteEventArgs(ListChangedType.Reset))
 		End Sub
 
+		''' <summary>The fields named after "Group By" in the template's group-by expressions.</summary>
+		Private Function GroupFields() As List(Of String)
+			Dim fields As New List(Of String)
+			For Each expression As String In _Template.GroupByExpressions
+				Dim match As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(expression, "group\s+by\s+(.+)$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+				If match.Success Then
+					For Each field As String In match.Groups(1).Value.Split(","c)
+						fields.Add(field.Trim().Trim("["c, "]"c))
+					Next
+				End If
+			Next
+			Return fields
+		End Function
+
 		Private Sub BindView()
 			If IsDisposed Then Return
+			' Grouped rows stand together: the view is sorted by the group-by fields.
+			Dim view As DataView = TryCast(_List, DataView)
+			If view IsNot Nothing AndAlso GroupFields().Count > 0 AndAlso String.IsNullOrEmpty(view.Sort) Then
+				view.Sort = String.Join(", ", GroupFields().Where(Function(f) view.Table.Columns.Contains(f)).Select(Function(f) "[" & f & "]"))
+			End If
 			_View.DataSource = Nothing
 			_View.DataSource = _List
 			ApplyRowHeights()
@@ -830,7 +849,9 @@ Namespace Telerik.WinControls.UI
 			For Each column As GridViewDataColumn In Columns
 				Dim gridColumn As DataGridViewColumn = column.GridColumn
 				Dim caption As String = column.HeaderText
-				Dim visible As Boolean = column.IsVisible
+				' A column that rows are grouped by shows its values, first, in place of the group headers.
+				Dim visible As Boolean = column.IsVisible OrElse GroupFields().Contains(column.FieldName, StringComparer.OrdinalIgnoreCase)
+				If visible AndAlso Not column.IsVisible Then order.Insert(0, column)
 				If groups IsNot Nothing Then
 					Dim groupText As String = Nothing
 					visible = visible AndAlso grouped.TryGetValue(column, groupText)

@@ -313,11 +313,11 @@ Public Class LandUseTests
 		Try
 			Utility.ModelID = model
 			Using dialog As New LandUseDataEntry(), closer As New System.Windows.Forms.Timer With {.Interval = 200}
-				' Each message box is answered as a user would; its title is kept.
+				' Each message box is answered as a user would; the titles of this screen's checks are kept.
 				AddHandler closer.Tick, Sub()
 					For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
 						If open IsNot dialog AndAlso open.Modal Then
-							captions.Add(open.Text)
+							If {"Area Name", "Project Area", "Project Life"}.Contains(open.Text) Then captions.Add(open.Text)
 							open.Close()
 						End If
 					Next

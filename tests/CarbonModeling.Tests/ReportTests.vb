@@ -100,7 +100,7 @@ Public Class ReportTests
 			Dim messages As List(Of String) = Screen.Answering(DialogResult.OK, Sub() Screen.Run(summary, "GenerateReport"))
 			ViewerMayBeMissing(messages)
 
-			File.Copy(ReportFile(), "/tmp/h4_" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".pdf", True) : Dim text As String = PdfText(ReportFile())
+			Dim text As String = PdfText(ReportFile())
 			For Each expected As String In {"FICAT Project Report", "Report " & boundary, "Mill project described", "Note on Manufacturing",
 					"Element 1: Forest Carbon", "Element 3: Manufacturing Emissions", "Boiler", "Dryer", "1000", "Grid power",
 					"Element 7: Transportation", "Logs", "Heat sold", "Summary of Results", "Emissions associated with manufacturing", "1040",
@@ -140,7 +140,7 @@ Public Class ReportTests
 					Assert.StartsWith("FICAT: An error occurred in Export Summary to PDF.", messages(0))
 				End If
 
-				File.Copy(ReportFile(), "/tmp/h4_" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".pdf", True) : Dim text As String = PdfText(ReportFile())
+				Dim text As String = PdfText(ReportFile())
 				Assert.Contains("FICAT Summary of Results", text)
 				Assert.Contains("Summary note", text)
 				Assert.Contains("3. Emissions - Manufacturing", text)

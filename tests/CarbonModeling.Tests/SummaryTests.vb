@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Collections
 Imports System.Net
 Imports System.Reflection
 Imports System.Text
@@ -115,6 +114,9 @@ Public Class SummaryTests
 			Assert.False(Screen.Part(Of Label)(summary, "WoodMissingLabel").Visible)
 			Assert.False(Screen.Part(Of Label)(summary, "ModelDescriptionLabel").Visible)
 			Assert.True(CBool(Screen.Run(summary, "AllNotesEntered")))
+			' The summary's own note (asked for by Export Summary) is not one of the elements' notes.
+			_DataFacade.Notes_Save(model, Utility.Elements.Summary.ToString, "")
+			Assert.True(CBool(Screen.Run(summary, "AllNotesEntered")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
@@ -162,19 +164,10 @@ Public Class SummaryTests
 	<Fact>
 	Public Sub UploadAsksThenSendsTheModelFile()
 		Dim model As Guid = NewModelWithFigures(_DataFacade, "Upload test", "CRADLETOGATE")
-		' The upload website on a free port of this machine, for this test only.
-		Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-		probe.Start()
-		Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port.ToString & "/"
-		probe.Stop()
-		Dim settings As Specialized.NameValueCollection = System.Configuration.ConfigurationManager.AppSettings
-		GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(settings, False, Nothing)
-		Dim configured As String = settings("UploadURL")
-		settings.Set("UploadURL", url)
 		Dim listener As New HttpListener
-		listener.Prefixes.Add(url)
-		listener.Start()
+		listener.Prefixes.Add(System.Configuration.ConfigurationManager.AppSettings("UploadURL"))
 		Try
+			listener.Start()
 			Dim summary As New SummaryGate
 			Dim received As New List(Of String)
 			Dim serve = Sub()
@@ -194,6 +187,7 @@ Public Class SummaryTests
 
 			messages = Screen.Answering(DialogResult.Yes,
 				Sub() Screen.Run(summary, "UploadDataToFICATWebsiteToolStripMenuItem_Click", summary, EventArgs.Empty))
+			Assert.True(server.AsyncWaitHandle.WaitOne(10000))
 			serve.EndInvoke(server)
 			Assert.Equal(2, messages.Count)
 			Assert.Equal("Data Sent: Your data has been sent to our secure server.", messages(1))
@@ -203,7 +197,6 @@ Public Class SummaryTests
 			Assert.Contains(model.ToString, received(0))
 		Finally
 			listener.Close()
-			settings.Set("UploadURL", configured)
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
