@@ -111,8 +111,8 @@ WITH p AS (
 		LEFT JOIN "ProductSubGroup" s ON s."ProductSubGroupID" = g."ProductSubGroupID"
 		LEFT JOIN "Product" t ON t."ProductID" = s."ProductID"
 ), f AS (
-	SELECT p.*, (CASE WHEN "CalcCode" = 'FRACTION100' THEN exp(-100 * k)
-		ELSE (1 - exp(-100 * k)) / (100 * k) END)::numeric AS "InUseFraction"
+	SELECT p.*, (CASE WHEN "CalcCode" = 'FRACTION100' THEN exp(GREATEST(-100 * k, -700))
+		ELSE (1 - exp(GREATEST(-100 * k, -700))) / (100 * k) END)::numeric AS "InUseFraction"
 	FROM p
 )
 SELECT f.*,

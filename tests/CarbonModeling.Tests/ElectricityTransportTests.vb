@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports CarbonModeling
+Imports Telerik.WinControls.UI
 
 ''' <summary>
 ''' Electricity and steam imports, the CHP allocation tool and transportation, through the data layer as the
@@ -158,34 +159,47 @@ Public Class ElectricityTransportTests
 	End Sub
 
 	<Fact>
-	Public Sub ShipmentIsAddedEditedAndDeletedWithTotals()
+	Public Sub ShipmentIsAddedEditedAndDeletedWithTotalsOnTheScreen()
 		Dim model As Guid = _DataFacade.NewModel("Transportation test")
+		Dim captions As New List(Of String)
 		Try
-			' Source › New.
-			_DataFacade.SaveTransportationData(model, "New Item", Nothing, Nothing, "0", "0", Nothing, 0)
-			Dim row As DataRow = _DataFacade.GetTransportationData(model).Rows(0)
-			Assert.Equal("New Item", row("Description"))
-			Assert.Equal(Guid.Empty, row("FreightTypeID"))
+			Utility.ModelID = model
+			Using host As New System.Windows.Forms.Form(), screen As New Transportation With {.Dock = System.Windows.Forms.DockStyle.Fill}
+				host.Controls.Add(screen)
+				host.Show()
+				' Source › New.
+				Click(screen, "NewToolStripMenuItem_Click")
+				Dim shipments As RadGridView = Member(screen, "TransportationGrid")
+				Assert.Equal("New Item", shipments.Rows(0).Cells("Description").Value)
 
-			' 100 t over 200 km by truck (0.062 kg CO2/t-km) = 1.24 t CO2, direct.
-			SaveShipment(row, Lookup("FREIGHTTYPE", "WOOD"), Mode("Truck"), 100, 200, Lookup("EMISSIONTYPE", "DIRECT"),
-				CDec(row("EmissionFactor")))
-			row = _DataFacade.GetTransportationData(model).Rows(0)
-			Assert.Equal(0.062D, CDec(row("EmissionFactor")))
-			Assert.Equal(1.24D, CDec(row("Total")))
-			Assert.Equal("Truck", row("TransportationType"))
-			Dim totals As DataTable = _DataFacade.GetTransportationTotal(model)
-			Dim total As DataRow = totals.Select("FreightType = 'Total'")(0)
-			Assert.Equal(1.24D, CDec(total("Total")))
-			Assert.Equal(1.24D, CDec(total("Direct")))
-			Assert.Equal(0D, CDec(total("Indirect")))
-			Assert.Equal(100D, CDec(totals.Select("FreightType = 'Wood and fiber'")(0)("TotalAmount")))
+				' 100 t over 200 km by truck (0.062 kg CO2/t-km) = 1.24 t CO2, direct.
+				With shipments.Rows(0)
+					.Cells("FreightType").Value = Lookup("FREIGHTTYPE", "WOOD")
+					.Cells("TransportationType").Value = Mode("Truck")
+					.Cells("EmissionType").Value = Lookup("EMISSIONTYPE", "DIRECT")
+					.Cells("Amount").Value = 100D
+					.Cells("OneWayDistance").Value = 200D
+				End With
+				Click(screen, "TransportationGrid_CellEndEdit", New GridViewCellEventArgs(shipments.Rows(0), shipments.Columns("OneWayDistance"), 0, 5), shipments)
+				Assert.Equal(0.062D, CDec(shipments.Rows(0).Cells("EmissionFactor").Value))
+				Assert.Equal(1.24D, CDec(shipments.Rows(0).Cells("Total").Value))
+				Dim totals As RadGridView = Member(screen, "TotalsGrid")
+				Dim total As GridViewRowInfo = totals.Rows.Cast(Of GridViewRowInfo)().Single(Function(r) CStr(r.Cells("FreightType").Value) = "Total")
+				Assert.Equal(1.24D, CDec(total.Cells("TotalText").Value))
+				Dim saved As DataRow = _DataFacade.GetTransportationTotal(model).Select("FreightType = 'Total'")(0)
+				Assert.Equal(1.24D, CDec(saved("Direct")))
+				Assert.Equal(0D, CDec(saved("Indirect")))
 
-			' Source › Delete Selected.
-			_DataFacade.DeleteTransportationData(row("TransportationID"))
-			Assert.Equal(0, _DataFacade.GetTransportationData(model).Rows.Count)
-			Assert.Equal(0D, CDec(_DataFacade.GetTransportationTotal(model).Select("FreightType = 'Total'")(0)("Total")))
+				' Source › Delete Selected, confirmed.
+				Using answer As System.Windows.Forms.Timer = Answerer(captions, System.Windows.Forms.DialogResult.Yes)
+					Click(screen, "MenuDeleteSelectedArea_Click")
+				End Using
+				Assert.Equal(New String() {"Delete Record"}, captions.ToArray())
+				Assert.Equal(0, shipments.Rows.Count)
+				Assert.Equal(0D, CDec(_DataFacade.GetTransportationTotal(model).Select("FreightType = 'Total'")(0)("Total")))
+			End Using
 		Finally
+			Utility.ModelID = Guid.Empty
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
@@ -237,9 +251,27 @@ Public Class ElectricityTransportTests
 		CType(Member(owner, name), System.Windows.Forms.Control).Text = value
 	End Sub
 
-	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String)
-		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {owner, EventArgs.Empty})
+	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
+		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {If(sender, owner), If(args, EventArgs.Empty)})
 	End Sub
+
+	''' <summary>
+	''' Answers the message boxes this thread shows as a user would, keeping their titles.
+	''' </summary>
+	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As System.Windows.Forms.DialogResult) As System.Windows.Forms.Timer
+		Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
+		AddHandler closer.Tick, Sub()
+			For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+				If open.Modal AndAlso Not open.InvokeRequired Then
+					captions.Add(open.Text)
+					open.DialogResult = answer
+					open.Close()
+				End If
+			Next
+		End Sub
+		closer.Start()
+		Return closer
+	End Function
 
 #End Region
 

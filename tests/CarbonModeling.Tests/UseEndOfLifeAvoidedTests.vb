@@ -198,10 +198,10 @@ Public Class UseEndOfLifeAvoidedTests
 			Dim paper As Guid = ProductID(model, "Paper")
 			Using dialog As New AvoidedEmissions(AvoidedEmissions.AvoidedMode.Combustion, paper),
 					closer As New System.Windows.Forms.Timer With {.Interval = 200}
-				' The message box is answered as a user would.
+				' The message box this test raises is answered as a user would.
 				AddHandler closer.Tick, Sub()
 					For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-						If open IsNot dialog AndAlso open.Modal Then
+						If open IsNot dialog AndAlso open.Modal AndAlso Not open.InvokeRequired Then
 							captions.Add(open.Text)
 							open.Close()
 						End If
