@@ -235,9 +235,6 @@ Public Class ElectricityTransportTests
 
 #Region " Screen helpers "
 
-	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
-		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
-	End Function
 
 	Private Shared Sub SetValue(ByVal owner As Object, ByVal name As String, ByVal value As Decimal)
 		CType(Member(owner, name), Telerik.WinControls.UI.RadSpinEditor).Value = value
@@ -251,9 +248,6 @@ Public Class ElectricityTransportTests
 		CType(Member(owner, name), System.Windows.Forms.Control).Text = value
 	End Sub
 
-	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
-		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {If(sender, owner), If(args, EventArgs.Empty)})
-	End Sub
 
 	''' <summary>
 	''' Answers the message boxes this thread shows as a user would, keeping their titles.

@@ -217,13 +217,7 @@ Public Class ManufacturingTests
 
 #Region " Screen helpers "
 
-	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
-		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
-	End Function
 
-	Private Shared Sub Click(ByVal owner As Object, ByVal handler As String, Optional ByVal args As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
-		owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, New Object() {If(sender, owner), If(args, EventArgs.Empty)})
-	End Sub
 
 	Private Shared Sub Call0(ByVal owner As Object, ByVal method As String)
 		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, Nothing)

@@ -10,13 +10,7 @@ Public Class OtherTests
 
 	Private ReadOnly _DataFacade As New DataFacade.DataFacade
 
-	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
-		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
-	End Function
 
-	Private Shared Sub Invoke(ByVal owner As Object, ByVal method As String, ByVal ParamArray args() As Object)
-		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
-	End Sub
 
 	''' <summary>
 	''' Ends a cell edit as the grid does: the new value in the cell, then the grid's CellEndEdit.

@@ -18,13 +18,7 @@ Public Class ProductsTests
 		Return _DataFacade.GetLandFill().Select("Code = '" & code & "'")(0)("LandFillTypeID")
 	End Function
 
-	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
-		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
-	End Function
 
-	Private Shared Function Invoke(ByVal owner As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
-		Return owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
-	End Function
 
 	Private Shared Sub SetValue(ByVal owner As Object, ByVal name As String, ByVal value As Decimal)
 		CType(Member(owner, name), RadSpinEditor).Value = value

@@ -279,12 +279,6 @@ Public Class UseEndOfLifeAvoidedTests
 		End Try
 	End Sub
 
-	Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
-		Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
-	End Function
 
-	Private Shared Sub Invoke(ByVal owner As Object, ByVal method As String, ByVal ParamArray args() As Object)
-		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
-	End Sub
 
 End Class
