@@ -49,6 +49,16 @@ Namespace Telerik.WinControls.UI
 			UseVisualStyleBackColor = False
 		End Sub
 
+		''' <summary>
+		''' Mono's Control.OnEnabledChanged calls Refresh on every control below one that is enabled or disabled, as
+		''' the main window is while a dialog is shown. The element controls override Refresh to reload their grids,
+		''' which would lose the selected row under a message box; they stay disabled through their parents and are
+		''' only repainted.
+		''' </summary>
+		Protected Overrides Sub OnParentEnabledChanged(ByVal e As EventArgs)
+			Invalidate(True)
+		End Sub
+
 	End Class
 
 	''' <summary>The strip element of a tab strip: layout settings only.</summary>
