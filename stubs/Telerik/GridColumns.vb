@@ -548,6 +548,15 @@ Namespace Telerik.WinControls.UI
 			Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
 		End Function
 
+		''' <summary>The list opens on the entry the cell shows.</summary>
+		Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+			MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+			Dim combo As ComboBox = TryCast(DataGridView.EditingControl, ComboBox)
+			If combo Is Nothing OrElse Not TypeOf initialFormattedValue Is String Then Return
+			Dim index As Integer = combo.FindStringExact(DirectCast(initialFormattedValue, String))
+			If index >= 0 Then combo.SelectedIndex = index
+		End Sub
+
 	End Class
 
 	''' <summary>A column of buttons; a click raises the grid's CommandCellClick. The cell's value is its caption.</summary>
