@@ -15,46 +15,22 @@ Namespace Telerik.WinControls.UI
 	Public Class GridViewCellEventArgs
 		Inherits EventArgs
 
-		Private ReadOnly _Row As GridViewRowInfo
-		Private ReadOnly _Column As GridViewDataColumn
-		Private ReadOnly _RowIndex As Integer
-		Private ReadOnly _ColumnIndex As Integer
-
 		Public Sub New(ByVal row As GridViewRowInfo, ByVal column As GridViewDataColumn, ByVal rowIndex As Integer, ByVal columnIndex As Integer)
-			_Row = row
-			_Column = column
-			_RowIndex = rowIndex
-			_ColumnIndex = columnIndex
+			Me.Row = row
+			Me.Column = column
+			Me.RowIndex = rowIndex
+			Me.ColumnIndex = columnIndex
 		End Sub
 
 		Public ReadOnly Property Row As GridViewRowInfo
-			Get
-				Return _Row
-			End Get
-		End Property
-
 		Public ReadOnly Property Column As GridViewDataColumn
-			Get
-				Return _Column
-			End Get
-		End Property
-
 		Public ReadOnly Property RowIndex As Integer
-			Get
-				Return _RowIndex
-			End Get
-		End Property
-
 		Public ReadOnly Property ColumnIndex As Integer
-			Get
-				Return _ColumnIndex
-			End Get
-		End Property
 
 		Public ReadOnly Property Value As Object
 			Get
-				If _Row Is Nothing OrElse _Column Is Nothing Then Return Nothing
-				Return _Row.Cells(_Column.Index).Value
+				If Row Is Nothing OrElse Column Is Nothing Then Return Nothing
+				Return Row.Cells(Column.Index).Value
 			End Get
 		End Property
 
@@ -64,41 +40,17 @@ Namespace Telerik.WinControls.UI
 	Public Class GridViewCellCancelEventArgs
 		Inherits CancelEventArgs
 
-		Private ReadOnly _Row As GridViewRowInfo
-		Private ReadOnly _Column As GridViewDataColumn
-		Private ReadOnly _RowIndex As Integer
-		Private ReadOnly _ColumnIndex As Integer
-
 		Public Sub New(ByVal row As GridViewRowInfo, ByVal column As GridViewDataColumn, ByVal rowIndex As Integer, ByVal columnIndex As Integer)
-			_Row = row
-			_Column = column
-			_RowIndex = rowIndex
-			_ColumnIndex = columnIndex
+			Me.Row = row
+			Me.Column = column
+			Me.RowIndex = rowIndex
+			Me.ColumnIndex = columnIndex
 		End Sub
 
 		Public ReadOnly Property Row As GridViewRowInfo
-			Get
-				Return _Row
-			End Get
-		End Property
-
 		Public ReadOnly Property Column As GridViewDataColumn
-			Get
-				Return _Column
-			End Get
-		End Property
-
 		Public ReadOnly Property RowIndex As Integer
-			Get
-				Return _RowIndex
-			End Get
-		End Property
-
 		Public ReadOnly Property ColumnIndex As Integer
-			Get
-				Return _ColumnIndex
-			End Get
-		End Property
 
 	End Class
 

@@ -235,7 +235,6 @@ Public Class ElectricityTransportTests
 
 #Region " Screen helpers "
 
-
 	Private Shared Sub SetValue(ByVal owner As Object, ByVal name As String, ByVal value As Decimal)
 		CType(Member(owner, name), Telerik.WinControls.UI.RadSpinEditor).Value = value
 	End Sub
@@ -247,25 +246,6 @@ Public Class ElectricityTransportTests
 	Private Shared Sub SetText(ByVal owner As Object, ByVal name As String, ByVal value As String)
 		CType(Member(owner, name), System.Windows.Forms.Control).Text = value
 	End Sub
-
-
-	''' <summary>
-	''' Answers the message boxes this thread shows as a user would, keeping their titles.
-	''' </summary>
-	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As System.Windows.Forms.DialogResult) As System.Windows.Forms.Timer
-		Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
-		AddHandler closer.Tick, Sub()
-			For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-				If open.Modal AndAlso Not open.InvokeRequired Then
-					captions.Add(open.Text)
-					open.DialogResult = answer
-					open.Close()
-				End If
-			Next
-		End Sub
-		closer.Start()
-		Return closer
-	End Function
 
 #End Region
 

@@ -358,6 +358,4 @@ Public Class LandUseTests
 		End Try
 	End Sub
 
-
-
 End Class

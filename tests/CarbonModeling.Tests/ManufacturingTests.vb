@@ -107,7 +107,7 @@ Public Class ManufacturingTests
 			Dim wood As Guid = CType(fuels.Select("FuelName = 'Wood and wood waste'")(0)("EmissionFuelID"), Guid)
 			Using fuel As New FuelDetail With {.EmissionID = source, .EmissionFuelID = wood}
 				fuel.Show()
-				Call0(fuel, "DoCalcs")
+				Invoke(fuel, "DoCalcs")
 				Assert.Equal("2.48", CType(Member(fuel, "CO2EqTextBox"), TextBox).Text)
 			End Using
 			Assert.Equal(2.48D, CDec(_DataFacade.EmissionFuel_Get(wood).Rows(0)("CO2Eq")))
@@ -214,33 +214,5 @@ Public Class ManufacturingTests
 			Return shown
 		End Using
 	End Function
-
-#Region " Screen helpers "
-
-
-
-	Private Shared Sub Call0(ByVal owner As Object, ByVal method As String)
-		owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, Nothing)
-	End Sub
-
-	''' <summary>
-	''' Answers every message box as a user would, keeping its title: Yes/No boxes with the answer given.
-	''' </summary>
-	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As DialogResult) As Timer
-		Dim closer As New Timer With {.Interval = 200}
-		AddHandler closer.Tick, Sub()
-			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-				If open.Modal Then
-					captions.Add(open.Text)
-					open.DialogResult = answer
-					open.Close()
-				End If
-			Next
-		End Sub
-		closer.Start()
-		Return closer
-	End Function
-
-#End Region
 
 End Class

@@ -10,8 +10,6 @@ Public Class OtherTests
 
 	Private ReadOnly _DataFacade As New DataFacade.DataFacade
 
-
-
 	''' <summary>
 	''' Ends a cell edit as the grid does: the new value in the cell, then the grid's CellEndEdit.
 	''' </summary>

@@ -18,29 +18,9 @@ Public Class ProductsTests
 		Return _DataFacade.GetLandFill().Select("Code = '" & code & "'")(0)("LandFillTypeID")
 	End Function
 
-
-
 	Private Shared Sub SetValue(ByVal owner As Object, ByVal name As String, ByVal value As Decimal)
 		CType(Member(owner, name), RadSpinEditor).Value = value
 	End Sub
-
-	''' <summary>
-	''' Answers every message box as a user would, with its first button (OK or Yes), keeping its title.
-	''' </summary>
-	Private Shared Function Answerer(ByVal captions As List(Of String)) As Timer
-		Dim closer As New Timer With {.Interval = 200}
-		AddHandler closer.Tick, Sub()
-			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-				If open.Modal Then
-					captions.Add(open.Text)
-					open.DialogResult = DialogResult.Yes
-					open.Close()
-				End If
-			Next
-		End Sub
-		closer.Start()
-		Return closer
-	End Function
 
 	''' <summary>
 	''' Fills the new-product dialog as a user does: description, a grade from the type menu (its defaults),
@@ -123,7 +103,7 @@ Public Class ProductsTests
 				host.Controls.Add(screen)
 				host.Show()
 				Application.DoEvents()
-				Using answer As Timer = Answerer(captions)
+				Using answer As Timer = Answerer(captions, DialogResult.Yes)
 					Invoke(screen, "DeleteSelectedToolStripMenuItem_Click", screen, EventArgs.Empty)
 				End Using
 			End Using
@@ -145,7 +125,7 @@ Public Class ProductsTests
 		Dim captions As New List(Of String)
 		Try
 			Utility.ModelID = model
-			Using dialog As New ProductsDetail(), answer As Timer = Answerer(captions)
+			Using dialog As New ProductsDetail(), answer As Timer = Answerer(captions, DialogResult.Yes)
 				Dim errors As ErrorProvider = Member(dialog, "ErrorProvider1")
 				Invoke(dialog, "SaveButton_Click", dialog, EventArgs.Empty)
 				CType(Member(dialog, "GDescriptionTextBox"), TextBox).Text = "Studs"

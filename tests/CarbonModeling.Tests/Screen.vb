@@ -23,6 +23,24 @@ Friend Module Screen
 		Return owner.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, args)
 	End Function
 
+	''' <summary>
+	''' Answers the modal forms this thread shows (message boxes among them) as a user would, keeping their titles.
+	''' </summary>
+	Public Function Answerer(ByVal captions As List(Of String), ByVal answer As DialogResult) As Timer
+		Dim closer As New Timer With {.Interval = 200}
+		AddHandler closer.Tick, Sub()
+			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+				If open.Modal AndAlso Not open.InvokeRequired Then
+					captions.Add(open.Text)
+					open.DialogResult = answer
+					open.Close()
+				End If
+			Next
+		End Sub
+		closer.Start()
+		Return closer
+	End Function
+
 	''' <summary>A control or field of a screen, by name.</summary>
 	Public Function Part(Of T)(ByVal owner As Object, ByVal name As String) As T
 		Dim prop As PropertyInfo = owner.GetType().GetProperty(name, AnyMember)

@@ -279,6 +279,4 @@ Public Class UseEndOfLifeAvoidedTests
 		End Try
 	End Sub
 
-
-
 End Class

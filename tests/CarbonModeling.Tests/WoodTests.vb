@@ -183,8 +183,6 @@ Public Class WoodTests
 
 #Region " Screen helpers "
 
-
-
 	''' <summary>
 	''' Enters a value in the first row of a grid, as a cell edit does, and runs the grid's CellEndEdit handler.
 	''' </summary>
@@ -198,24 +196,6 @@ Public Class WoodTests
 			grid.Rows(index).Cells("UserValue").Value = values(index)
 		Next
 	End Sub
-
-	''' <summary>
-	''' Answers every message box as a user would, keeping its title: Yes/No boxes with the answer given.
-	''' </summary>
-	Private Shared Function Answerer(ByVal captions As List(Of String), ByVal answer As DialogResult) As Timer
-		Dim closer As New Timer With {.Interval = 200}
-		AddHandler closer.Tick, Sub()
-			For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-				If open.Modal Then
-					captions.Add(open.Text)
-					open.DialogResult = answer
-					open.Close()
-				End If
-			Next
-		End Sub
-		closer.Start()
-		Return closer
-	End Function
 
 #End Region
 
