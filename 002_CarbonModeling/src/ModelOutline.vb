@@ -534,13 +534,15 @@ Public Class ModelOutline
     ''' <summary>
     ''' Swaps a tab's introduction for the control built by PreloadControls, so PreloadControls must
     ''' have run first; disposing Controls(0) also removes it from the panel, leaving the new
-    ''' control as the only child.
+    ''' control as the only child. The control is refreshed, so it shows the model's current data
+    ''' rather than that of when it was built.
     ''' </summary>
     Public Sub LoadUserControl(element As CarbonModeling.Utility.Elements)
         Select Case element
             Case Elements.Avoided
                 AvoidedTab.ContentPanel.Controls(0).Dispose()
                 AvoidedTab.ContentPanel.Controls.Add(_Avoided)
+                _Avoided.Refresh()
             Case Elements.Benchmarking
                 ' Clear rather than Dispose of Controls(0), because AddIntroductionsToTabs puts
                 ' two introductions on this tab and both must go.
@@ -549,14 +551,19 @@ Public Class ModelOutline
             Case Elements.Electricity
                 ElectricityTab.ContentPanel.Controls(0).Dispose()
                 ElectricityTab.ContentPanel.Controls.Add(_Electricity)
+                _Electricity.Refresh()
             Case Elements.EndOfLife
                 EndOfLifeTab.ContentPanel.Controls(0).Dispose()
                 EndOfLifeTab.ContentPanel.Controls.Add(_EndOfLife)
+                _EndOfLife.Refresh()
             Case Elements.Fiber
                 If WoodTab.ContentPanel.Controls.Count > 0 Then WoodTab.ContentPanel.Controls(0).Dispose()
                 WoodTab.ContentPanel.Controls.Add(_WoodProduction)
+                _WoodProduction.Refresh()
             Case Elements.InProducts
-                CarbonInProductsTab.ContentPanel.Controls(0).Dispose()
+                ' Cleared rather than Dispose of Controls(0), because RefreshGWPTabs adds a screen
+                ' behind the introduction each time the boundary is saved.
+                CarbonInProductsTab.ContentPanel.Controls.Clear()
                 ' The gate boundary uses its own carbon-in-products control, matching the choice
                 ' made in RefreshGWPTabs.
                 If BoundaryType = Utility.BoundaryTypes.Gate Then 'SET BOUNDARY
@@ -564,25 +571,32 @@ Public Class ModelOutline
                 Else
                     CarbonInProductsTab.ContentPanel.Controls.Add(_CarbonInProducts)
                 End If
+                CarbonInProductsTab.ContentPanel.Controls(0).Refresh()
                 _CarbonInProductsActive = True
             Case Elements.LandBasedCarbon
                 LandBasedCarbonTab.ContentPanel.Controls(0).Dispose()
                 LandBasedCarbonTab.ContentPanel.Controls.Add(_LandUseSummary)
+                _LandUseSummary.Refresh()
             Case Elements.Manufacturing
                 EmissionsManufacturingTab.ContentPanel.Controls(0).Dispose()
                 EmissionsManufacturingTab.ContentPanel.Controls.Add(_EmissionsManufacturing)
+                _EmissionsManufacturing.Refresh()
             Case Elements.Other
                 OtherTab.ContentPanel.Controls(0).Dispose()
                 OtherTab.ContentPanel.Controls.Add(_Other)
+                _Other.Refresh()
             Case Elements.ProductUse
                 ProductUseTab.ContentPanel.Controls(0).Dispose()
                 ProductUseTab.ContentPanel.Controls.Add(_ProductUse)
+                _ProductUse.Refresh()
             Case Elements.Transportation
                 TransportationTab.ContentPanel.Controls(0).Dispose()
                 TransportationTab.ContentPanel.Controls.Add(_Transportation)
+                _Transportation.Refresh()
             Case Elements.Uncertainty
                 UncertaintyTab.ContentPanel.Controls(0).Dispose()
                 UncertaintyTab.ContentPanel.Controls.Add(_Uncertainty)
+                _Uncertainty.Refresh()
 
             Case Else
         End Select
