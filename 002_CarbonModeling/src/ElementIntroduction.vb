@@ -102,8 +102,8 @@ Public Class ElementIntroduction
     End Sub
 
     Private Sub DisplayRichTextBox_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles DisplayRichTextBox.LinkClicked
-        ' The link text goes to the shell, which opens it with its default handler.
-        System.Diagnostics.Process.Start(e.LinkText)
+        ' The link opens with the desktop's default handler.
+        Utility.OpenWithDesktop(e.LinkText)
     End Sub
 
     Private Sub ElementIntroduction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -499,6 +499,18 @@ Public Module Utility
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Opens a document or a web link with the desktop's own program: xdg-open where the program
+    ''' runs on Unix, the shell elsewhere.
+    ''' </summary>
+    Public Sub OpenWithDesktop(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
+        Else
+            Process.Start(target)
+        End If
+    End Sub
+
     Private Sub WriteCell(ByVal writer As XmlWriter, ByVal value As Object)
         Const SheetNamespace As String = "urn:schemas-microsoft-com:office:spreadsheet"
         Dim text As String = If(IsDBNull(value), String.Empty, value.ToString)

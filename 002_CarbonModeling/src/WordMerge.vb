@@ -210,7 +210,7 @@ Public Class WordMerge
         ' Save PDF
         myPDF.Save(strPDF)
 
-        Process.Start(strPDF)
+        OpenWithDesktop(strPDF)
 
     End Sub
 

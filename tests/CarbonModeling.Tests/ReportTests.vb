@@ -19,18 +19,6 @@ Public Class ReportTests
 		Return Path.GetDirectoryName(program.Location) & String.Format(Configuration.ConfigurationManager.AppSettings("OutputFile"), "pdf")
 	End Function
 
-	''' <summary>
-	''' The finished PDF is opened with the desktop's viewer; where there is none, that last step fails after the
-	''' file is written, and says so.
-	''' </summary>
-	Private Shared Sub ViewerMayBeMissing(ByVal messages As List(Of String))
-		If messages.Count > 0 Then
-			Assert.Single(messages)
-			Assert.StartsWith("FICAT: An error occurred in Run Report.", messages(0))
-			Assert.True(File.Exists(ReportFile()), ReportFile())
-		End If
-	End Sub
-
 	Private Shared Function PdfText(ByVal file As String) As String
 		Dim info As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
 		Using reader As Process = Process.Start(info)
@@ -97,8 +85,8 @@ Public Class ReportTests
 			Dim summary As UserControl = If(boundary = "CRADLETOGATE", CType(New SummaryGate, UserControl), New SummaryGrave)
 			' As Generate Report does before its worker writes the report.
 			Screen.SetPart(summary, "_UncertaintyData", New Uncertainty(CType(summary, SummaryInterface)).UncertaintyData)
-			Dim messages As List(Of String) = Screen.Answering(DialogResult.OK, Sub() Screen.Run(summary, "GenerateReport"))
-			ViewerMayBeMissing(messages)
+			' The job ends by opening the PDF with the desktop's viewer, with no error box, whether a viewer is there or not.
+			Assert.Empty(Screen.Answering(DialogResult.OK, Sub() Screen.Run(summary, "GenerateReport")))
 
 			Dim text As String = PdfText(ReportFile())
 			For Each expected As String In {"FICAT Project Report", "Report " & boundary, "Mill project described", "Note on Manufacturing",
@@ -134,11 +122,7 @@ Public Class ReportTests
 					Sub() Screen.Run(summary, "AcrobatFormatpdfToolStripMenuItem_Click", summary, EventArgs.Empty))
 				' The summary's notes are asked for first.
 				Assert.Equal("Summary Notes", messages(0))
-				messages.RemoveAt(0)
-				If messages.Count > 0 Then
-					Assert.Single(messages)
-					Assert.StartsWith("FICAT: An error occurred in Export Summary to PDF.", messages(0))
-				End If
+				Assert.Single(messages)
 
 				Dim text As String = PdfText(ReportFile())
 				Assert.Contains("FICAT Summary of Results", text)
