@@ -526,9 +526,10 @@ Public Class Avoided
         ExportsGrid.DataSource = _DataFacade.AvoidedExport_List(Utility.ModelID)
         ' A null DataSource or a non-DataTable result would fail this cast.
         If CType(ExportsGrid.DataSource, DataTable).Rows.Count > 0 Then
-            ' The total is read from the first row only. With no rows, the label keeps its
-            ' previous text.
+            ' The total is read from the first row only. With no rows, it is 0.
             Me.TotalLabel.Text = CType(CType(ExportsGrid.DataSource, DataTable).Rows(0)("TotalEmissions"), String)
+        Else
+            Me.TotalLabel.Text = "0"
         End If
     End Sub
 

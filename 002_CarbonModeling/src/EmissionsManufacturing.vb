@@ -276,6 +276,9 @@ Public Class EmissionsManufacturing
 
         With SplitContainer1
             .Size = New System.Drawing.Size(RadTabStrip1.Width - 5, RadTabStrip1.Height - 50)
+            ' The biomass link sits below the grids, inside the tab page.
+            .Height -= BiomassLabel.Height + 10
+            BiomassLabel.Top = .Bottom + 4
             ' The splitter is placed at 60% of this control's height, not the container's. For
             ' example, 590 px gives 354.
             .SplitterDistance = Me.Height * 0.6

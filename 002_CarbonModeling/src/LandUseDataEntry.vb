@@ -212,19 +212,24 @@ Public Class LandUseDataEntry
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Editing the last grid row does not start a recalculation.
-            If Not (e.RowIndex = Me.PoolsGrid.Rows.Count - 1) Then
-                Select Case LandUseTypeList.Text.ToLower
-                    Case "grass land" : PoolsGridUpdateGrassland()
-                    Case "crop land" : PoolsGridUpdateCropland()
-                    Case "forest - natural", "forest - plantation" : PoolsGridUpdateForest()
-                    Case "settlement" : PoolsGridUpdateSettlement()
-                End Select
-            End If
+            If Not (e.RowIndex = Me.PoolsGrid.Rows.Count - 1) Then RecalculatePools()
         Catch ex As Exception
             Utility.handleError(ex, "PoolsGrid_CellEndEdit")
         Finally
             Me.Cursor = Cursors.Default
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes the derived pools from the values in the grid and the project life.
+    ''' </summary>
+    Private Sub RecalculatePools()
+        Select Case LandUseTypeList.Text.ToLower
+            Case "grass land" : PoolsGridUpdateGrassland()
+            Case "crop land" : PoolsGridUpdateCropland()
+            Case "forest - natural", "forest - plantation" : PoolsGridUpdateForest()
+            Case "settlement" : PoolsGridUpdateSettlement()
+        End Select
     End Sub
 
     ''' <summary>
@@ -784,6 +789,10 @@ Public Class LandUseDataEntry
         ' With no rows the method returns before rebinding, so the grid keeps its previous rows.
         If userCalcs.Tables.Count = 0 OrElse userCalcs.Tables(0).Rows.Count = 0 Then Return
         Me.PoolsGrid.DataSource = userCalcs.Tables(0)
+        ' The total land-use carbon on an organic soil takes the project life, which the
+        ' default values leave out; a valid project life recomputes it as an edit does.
+        Dim ProjectLife As Short
+        If Short.TryParse(Me.ProjectLifeTextBox.Text, ProjectLife) AndAlso ProjectLife >= 1 Then RecalculatePools()
 
         ' AGBMLabel mirrors the UserData value in row 0.
         Me.AGBMLabel.Text = PoolsGrid.Rows(0).Cells("UserData").Value.ToString()

@@ -185,6 +185,7 @@ Public Class Other
         InfoLabel.Visible = ProductsGrid.RowCount.Equals(0)
         ' One row with no factor is enough to show the warning, so the loop stops at the first
         ' one.
+        lblDefaultValueMissing.Visible = False
         For Each Row As DataRow In dt.Rows
             If Row("RoundedResults") Is DBNull.Value Then
                 lblDefaultValueMissing.Visible = True

@@ -439,7 +439,7 @@ Partial Class WoodProduction
         Me.VirginWoodTotalsGrid.MasterGridViewTemplate.ShowRowHeaderColumn = False
         Me.VirginWoodTotalsGrid.Name = "VirginWoodTotalsGrid"
         Me.VirginWoodTotalsGrid.ShowGroupPanel = False
-        Me.VirginWoodTotalsGrid.Size = New System.Drawing.Size(790, 100)
+        Me.VirginWoodTotalsGrid.Size = New System.Drawing.Size(790, 120)
         Me.VirginWoodTotalsGrid.ThemeName = "SELDENIX_FICAT"
         '
         'RecoveredFiberTotalsGrid
@@ -500,7 +500,7 @@ Partial Class WoodProduction
         Me.RecoveredFiberTotalsGrid.MasterGridViewTemplate.ShowRowHeaderColumn = False
         Me.RecoveredFiberTotalsGrid.Name = "RecoveredFiberTotalsGrid"
         Me.RecoveredFiberTotalsGrid.ShowGroupPanel = False
-        Me.RecoveredFiberTotalsGrid.Size = New System.Drawing.Size(790, 100)
+        Me.RecoveredFiberTotalsGrid.Size = New System.Drawing.Size(790, 120)
         Me.RecoveredFiberTotalsGrid.ThemeName = "SELDENIX_FICAT"
         '
         'NonWoodFiberTotalsGrid
@@ -561,7 +561,7 @@ Partial Class WoodProduction
         Me.NonWoodFiberTotalsGrid.MasterGridViewTemplate.ShowRowHeaderColumn = False
         Me.NonWoodFiberTotalsGrid.Name = "NonWoodFiberTotalsGrid"
         Me.NonWoodFiberTotalsGrid.ShowGroupPanel = False
-        Me.NonWoodFiberTotalsGrid.Size = New System.Drawing.Size(790, 100)
+        Me.NonWoodFiberTotalsGrid.Size = New System.Drawing.Size(790, 120)
         Me.NonWoodFiberTotalsGrid.ThemeName = "SELDENIX_FICAT"
         '
         'WoodProduction
@@ -573,6 +573,7 @@ Partial Class WoodProduction
         Me.Controls.Add(Me.MainMenu)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Name = "WoodProduction"
+        Me.Padding = New System.Windows.Forms.Padding(0, 0, 0, 50)
         Me.Size = New System.Drawing.Size(800, 590)
         CType(Me.VirginWoodGrid.MasterGridViewTemplate, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.VirginWoodGrid, System.ComponentModel.ISupportInitialize).EndInit()

@@ -622,6 +622,8 @@ Namespace Telerik.WinControls.UI
 			End If
 			_View.DataSource = Nothing
 			_View.DataSource = _List
+			' Group-by expressions added since the columns were made show their columns now.
+			ShowHeaders()
 			ApplyRowHeights()
 		End Sub
 

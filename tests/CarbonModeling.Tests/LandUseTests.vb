@@ -130,6 +130,27 @@ Public Class LandUseTests
 		Assert.Equal(-43.6D, CDec(grass("GrassLandTotalCarbon")))
 	End Sub
 
+	''' <summary>
+	''' The wizard's first figures on an organic soil already take the project life, as the saved area does:
+	''' temperate native moist grassland, biomass 6.4 less 2.5 t C/ha/yr over 10 years = -18.6.
+	''' </summary>
+	<Fact>
+	Public Sub OrganicSoilTotalOnThePoolsTabTakesTheProjectLife()
+		Using dialog As New LandUseDataEntry()
+			Invoke(dialog, "OnLoad", EventArgs.Empty)
+			Dim list = Function(name As String) CType(Member(dialog, name), System.Windows.Forms.ComboBox)
+			CType(Member(dialog, "ProjectLifeTextBox"), System.Windows.Forms.TextBox).Text = "10"
+			list("LandUseTypeList").SelectedValue = Lookup("LANDUSETYPE", "GRASSLAND")
+			list("DomainList").SelectedValue = Lookup("DOMAIN", "TEMPERATE")
+			list("GrasslandLandTypeList").SelectedValue = Lookup("LANDTYPE", "NATIVE")
+			list("GrasslandMoistureTypeList").SelectedValue = Lookup("MOISTURETYPE", "MOIST")
+			list("GrasslandSoilTypeList").SelectedValue = Lookup("SOILTYPE", "ORGANIC")
+			Dim pools As Telerik.WinControls.UI.RadGridView = Member(dialog, "PoolsGrid")
+			Assert.Equal(New Decimal() {6.4D, 2.5D, -18.6D},
+				pools.Rows.Cast(Of Telerik.WinControls.UI.GridViewRowInfo)().Select(Function(r) CDec(r.Cells("UserData").Value)).ToArray())
+		End Using
+	End Sub
+
 	<Fact>
 	Public Sub ChoiceListsNarrowToTheLandUse()
 		Dim cmd As DbCommand = _DataFacade.CarbonDatabase.GetStoredProcCommand("GetLandUseLookupList_S")

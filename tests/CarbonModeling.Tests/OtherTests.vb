@@ -169,6 +169,11 @@ Public Class OtherTests
 				Assert.False(CType(Member(screen, "InfoLabel"), Control).Visible)
 				Assert.True(CType(Member(screen, "lblDefaultValueMissing"), Control).Visible)
 				Assert.Equal(0D, Total(screen, "Total"))
+
+				' Once the product has a factor, the warning goes.
+				_DataFacade.UpdateProductRoundedResults(model, _DataFacade.GetCarbonInProductDataDetail(model).Rows(0)("CarbonInProductDetailID"), 1.5D, False)
+				screen.Refresh()
+				Assert.False(CType(Member(screen, "lblDefaultValueMissing"), Control).Visible)
 			End Using
 		Finally
 			Utility.ModelID = Guid.Empty

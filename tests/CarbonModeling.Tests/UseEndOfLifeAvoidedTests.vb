@@ -251,7 +251,18 @@ Public Class UseEndOfLifeAvoidedTests
 
 			_DataFacade.AvoidedExport_Delete(exports.Rows(0)("EnergyExportID"))
 			Assert.Equal(2.52D, CDec(_DataFacade.AvoidedExport_List(model).Rows(0)("TotalEmissions")))
+
+			' The Exports tab's total follows the list down to the last export.
+			Utility.ModelID = model
+			Using exportsTab As New Avoided()
+				Dim total As System.Windows.Forms.Label = Part(Of System.Windows.Forms.Label)(exportsTab, "TotalLabel")
+				Assert.Equal(2.52D, CDec(total.Text))
+				_DataFacade.AvoidedExport_Delete(_DataFacade.AvoidedExport_List(model).Rows(0)("EnergyExportID"))
+				exportsTab.Refresh()
+				Assert.Equal("0", total.Text)
+			End Using
 		Finally
+			Utility.ModelID = Guid.Empty
 			_DataFacade.DeleteModel(model)
 		End Try
 	End Sub
