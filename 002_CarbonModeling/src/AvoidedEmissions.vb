@@ -66,7 +66,7 @@ Public Class AvoidedEmissions
     End Sub
 
     Private Sub LoadCombustion()
-        If _Data.Rows.Count > 0 Then
+        If _Row.Length > 0 Then
             ' The defaults come from the first row of the product group looked up for this row.
             Dim dt As DataTable = _DataFacade.GetProductGroupFromProductType(_Row(0).Item("ProductTypeID"))
             CarbonDefaultLabel.Text = dt.Rows(0).Item("CarbonPermanentlySequestered")
@@ -189,7 +189,7 @@ Public Class AvoidedEmissions
             ErrMsg = "There is no product associated with this record please close the form and try again."
         End If
         If IsNothing(LandfillTypeList.SelectedValue) Then
-            ErrMsg = "Please select a landfill type."
+            ErrMsg += vbNewLine + "Please select a landfill type."
         End If
         If CarbonTextBox.Text.Trim.Length = 0 OrElse Not IsNumeric(CarbonTextBox.Text) Then
             ErrMsg += vbNewLine + "Please enter a quantity for Carbon that is 'Permanently Sequestered'."
@@ -199,6 +199,9 @@ Public Class AvoidedEmissions
         End If
         If GeneratedTextBox.Text.Trim.Length = 0 OrElse Not IsNumeric(GeneratedTextBox.Text) Then
             ErrMsg += vbNewLine + "Please enter a quantity for Generated Methane that is Collected and Burned."
+        End If
+        If _Mode = AvoidedMode.Recycling AndAlso (BiomassCarbonTextBox.Text.Trim.Length = 0 OrElse Not IsNumeric(BiomassCarbonTextBox.Text)) Then
+            ErrMsg += vbNewLine + "Please enter a quantity for Biomass Carbon Content of Product."
         End If
 
         ' All validation messages are gathered and shown together in one box.
