@@ -66,6 +66,7 @@ Public Class CarbonInProducts
                 Popup = New ProductsDetail(CurrentDataRow)
                 Me.Cursor = Cursors.Default
                 Popup.ShowDialog()
+                Popup.Dispose()
                 LoadGrid()
             End If
         Catch ex As Exception
@@ -85,6 +86,7 @@ Public Class CarbonInProducts
         Try
             Dim Popup As New ProductsDetail()
             Popup.ShowDialog()
+            Popup.Dispose()
             LoadGrid()
         Catch ex As Exception
             handleError(ex, "Carbon in products")
