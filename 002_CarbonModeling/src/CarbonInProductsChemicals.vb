@@ -174,6 +174,7 @@ Public Class CarbonInProductsChemicals
     ''' </summary>
     Private Sub ChemicalGrid_CurrentRowChanged(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CurrentRowChangedEventArgs) Handles ChemicalGrid.CurrentRowChanged
         Try
+            If e.CurrentRow Is Nothing Then Exit Sub
             Dim chemicalID As Guid = CType(e.CurrentRow.Cells("Chemical").Value, Guid)
             Dim dRow As DataRow = _ChemicalLookup.Select("ChemicalLookupId = '" & chemicalID.ToString & "'")(0)
             With e.CurrentRow
