@@ -60,6 +60,7 @@ Public Class CarbonInProductsGate
                 Dim carbonInProductForm As New ProductsDetailGate(searchSugarCrops(0))
                 Cursor = Cursors.Default
                 carbonInProductForm.ShowDialog()
+                carbonInProductForm.Dispose()
                 LoadGrid()
             End If
         Catch ex As Exception
@@ -79,6 +80,7 @@ Public Class CarbonInProductsGate
         Try
             Dim newProfuctForm As New ProductsDetail
             newProfuctForm.ShowDialog()
+            newProfuctForm.Dispose()
             LoadGrid()
         Catch ex As Exception
             handleError(ex, "Carbon in products")
