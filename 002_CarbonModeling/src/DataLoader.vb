@@ -116,9 +116,16 @@ Public Class DataLoader
 		_LookupDatabase.AddInParameter(ForestCmd, "@PlantAgeID", DbType.Guid, Me.PlantAgeList.SelectedValue)
 		_LookupDatabase.AddInParameter(ForestCmd, "@AboveGroundBiomassID", DbType.Guid, Me.AGBMList.SelectedValue)
 		_LookupDatabase.AddInParameter(ForestCmd, "@DegradationID", DbType.Guid, Me.DegradationList.SelectedValue)
-		' CDec parses with the current culture. Empty or non-numeric text throws here, before the
-		' insert runs.
-		_LookupDatabase.AddInParameter(ForestCmd, "@Value", DbType.Decimal, CDec(Me.ValueTextBox.Text))
+		' CDec parses with the current culture. Empty or non-numeric text is reported here, and the
+		' insert does not run.
+		Dim Value As Decimal
+		Try
+			Value = CDec(Me.ValueTextBox.Text)
+		Catch ex As InvalidCastException
+			MessageBox.Show("The value must be a number.")
+			Return
+		End Try
+		_LookupDatabase.AddInParameter(ForestCmd, "@Value", DbType.Decimal, Value)
 
 		_LookupDatabase.ExecuteNonQuery(ForestCmd)
 
