@@ -34,7 +34,7 @@ Partial Class Electricity
         Dim GridViewTextBoxColumn4 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
         Dim GridViewTextBoxColumn5 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
         Dim GridViewTextBoxColumn6 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
-        Dim GridViewDecimalColumn5 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
+        Dim GridViewTextBoxColumn7 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
         Dim GridViewDecimalColumn6 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Electricity))
         Dim ThemeSource1 As Telerik.WinControls.ThemeSource = New Telerik.WinControls.ThemeSource()
@@ -334,13 +334,13 @@ Partial Class Electricity
         Me.TotalGridView.MasterGridViewTemplate.AllowRowResize = False
         Me.TotalGridView.MasterGridViewTemplate.AutoExpandGroups = True
         Me.TotalGridView.MasterGridViewTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
-        GridViewDecimalColumn5.DataType = GetType(Decimal)
-        GridViewDecimalColumn5.FieldAlias = "Description"
-        GridViewDecimalColumn5.FieldName = "Description"
-        GridViewDecimalColumn5.HeaderText = "Source"
-        GridViewDecimalColumn5.UniqueName = "Description"
-        GridViewDecimalColumn5.Width = 390
-        GridViewDecimalColumn5.WrapText = True
+        GridViewTextBoxColumn7.DataType = GetType(String)
+        GridViewTextBoxColumn7.FieldAlias = "Description"
+        GridViewTextBoxColumn7.FieldName = "Description"
+        GridViewTextBoxColumn7.HeaderText = "Source"
+        GridViewTextBoxColumn7.UniqueName = "Description"
+        GridViewTextBoxColumn7.Width = 390
+        GridViewTextBoxColumn7.WrapText = True
         GridViewDecimalColumn6.DataType = GetType(Decimal)
         GridViewDecimalColumn6.FieldAlias = "Total"
         GridViewDecimalColumn6.FieldName = "Total"
@@ -348,7 +348,7 @@ Partial Class Electricity
         GridViewDecimalColumn6.UniqueName = "Total"
         GridViewDecimalColumn6.Width = 390
         GridViewDecimalColumn6.WrapText = True
-        Me.TotalGridView.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn5)
+        Me.TotalGridView.MasterGridViewTemplate.Columns.Add(GridViewTextBoxColumn7)
         Me.TotalGridView.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn6)
         Me.TotalGridView.MasterGridViewTemplate.EnableSorting = False
         Me.TotalGridView.MasterGridViewTemplate.ShowGroupedColumns = True
