@@ -43,7 +43,7 @@ Public Class Electricity
         End Get
     End Property
 
-    Private Sub Controls_ValueChanged(sender As Object, e As EventArgs) Handles HeatOutputTextBox.ValueChanged, HeatOutputTextBox.LostFocus, TotalEmissionsTextBox.ValueChanged, TotalEmissionsTextBox.LostFocus, FuelInputTextBox.ValueChanged, FuelInputTextBox.ValueChanged, PowerOutputTextBox.ValueChanged, PowerOutputTextBox.LostFocus, SelectedValueTextBox.ValueChanged, SelectedValueTextBox.LostFocus
+    Private Sub Controls_ValueChanged(sender As Object, e As EventArgs) Handles HeatOutputTextBox.ValueChanged, HeatOutputTextBox.LostFocus, TotalEmissionsTextBox.ValueChanged, TotalEmissionsTextBox.LostFocus, FuelInputTextBox.ValueChanged, FuelInputTextBox.LostFocus, PowerOutputTextBox.ValueChanged, PowerOutputTextBox.LostFocus, SelectedValueTextBox.ValueChanged, SelectedValueTextBox.LostFocus
         If FuelInput < (HeatOutput + PowerOutput) Then
             ErrorProvider1.SetError(FuelInputTextBox, "Energy input must be greater than or equal to energy output.")
 
@@ -197,6 +197,7 @@ Public Class Electricity
             ElectricitySteamGrid.Rows(clickedCell.RowIndex).Cells("Explanation").Value = explanationForm.Explanation
             SaveRow(clickedCell.RowIndex)
         End If
+        explanationForm.Dispose()
 
     End Sub
     Private Sub SaveRow(ByVal rowIndex As Integer)
