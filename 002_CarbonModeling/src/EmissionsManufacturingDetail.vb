@@ -60,6 +60,7 @@ Public Class EmissionsManufacturingDetail
         Catch ex As Exception
             handleError(ex, "Add")
         Finally
+            f.Dispose()
             Cursor = Cursors.Default
         End Try
     End Sub
@@ -74,6 +75,7 @@ Public Class EmissionsManufacturingDetail
         Catch ex As Exception
             handleError(ex, "Add Fuel")
         Finally
+            f.Dispose()
             Cursor = Cursors.Default
         End Try
     End Sub
@@ -128,6 +130,7 @@ Public Class EmissionsManufacturingDetail
         Me.Text = "GHG Fuel Calculator"
         CalculationGrid.DataSource() = New DataTable()
         Call LoadForm()
+        Cursor = Cursors.Default
     End Sub
 
     Private Sub CalculationGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculationGrid.Click
