@@ -3,9 +3,9 @@ Public Class FullRichtextBox
 
     Private Declare Function LoadLibraryA Lib "kernel32.dll" (ByVal lpFileName As String) As IntPtr
 
-    Protected Shadows ReadOnly Property CreateParams() As CreateParams
+    Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
-            Dim cp As CreateParams = New CreateParams()
+            Dim cp As CreateParams = MyBase.CreateParams
 
             ' RICHEDIT50W is the window class from msftedit.dll, so it is named only when that
             ' library loads.
