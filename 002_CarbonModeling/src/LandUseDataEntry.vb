@@ -277,7 +277,7 @@ Public Class LandUseDataEntry
             MineralSoilSOCref = CType(PoolsGrid.Rows(1).Cells("UserData").Value, Decimal)
             LandUseDistFactor = CType(PoolsGrid.Rows(2).Cells("UserData").Value, Decimal)
             TotalSoilCarbon = CType(PoolsGrid.Rows(3).Cells("UserData").Value, Decimal)
-            CropLandTotalCarbon = CType(PoolsGrid.Rows(4).Cells("UserData").Value, Decimal)
+            CropLandTotalCarbon = CType(PoolsGrid.Rows(5).Cells("UserData").Value, Decimal)
         End If
 
         ' CType on the project life text throws on an empty or non-numeric value.
@@ -311,7 +311,8 @@ Public Class LandUseDataEntry
         Else
             MineralSoilSOCref = CType(PoolsGrid.Rows(1).Cells("UserData").Value, Decimal)
             LandUseDistFactor = CType(PoolsGrid.Rows(2).Cells("UserData").Value, Decimal)
-            CropLandTotalCarbon = CType(PoolsGrid.Rows(3).Cells("UserData").Value, Decimal)
+            TotalSoilCarbon = CType(PoolsGrid.Rows(3).Cells("UserData").Value, Decimal)
+            CropLandTotalCarbon = CType(PoolsGrid.Rows(5).Cells("UserData").Value, Decimal)
         End If
         Dim GrasslandCalculations As DataTable = Me._DataFacade.GetGrasslandCalculations(GrassLandBiomass, MineralSoilSOCref, LandUseDistFactor, TotalSoilCarbon, EmissionFactor, CropLandTotalCarbon, CType(Me.ProjectLifeTextBox.Text, Integer), _
             CType(Me.GrasslandSoilTypeList.SelectedValue, Guid))
@@ -567,12 +568,7 @@ Public Class LandUseDataEntry
 
             Select Case LandUseTypeList.Text.ToLower
                 Case "grass land"
-                    If Not IsNothing(LandTypeList.SelectedValue) AndAlso Not LandTypeList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@LandTypeID", DbType.Guid, LandTypeList.SelectedValue)
-                    If Not IsNothing(CroplandLandSubTypeList.SelectedValue) AndAlso Not CroplandLandSubTypeList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@LandSubTypeID", DbType.Guid, CroplandLandSubTypeList.SelectedValue)
-                    If Not IsNothing(ContinentList.SelectedValue) AndAlso Not ContinentList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@ContinentID", DbType.Guid, ContinentList.SelectedValue)
-
-                    If Not IsNothing(PlantTypeList.SelectedValue) AndAlso Not PlantTypeList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@PlantTypeID", DbType.Guid, PlantTypeList.SelectedValue)
-                    If Not IsNothing(PlantAgeList.SelectedValue) AndAlso Not PlantAgeList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@PlantAgeID", DbType.Guid, PlantAgeList.SelectedValue)
+                    If Not IsNothing(GrasslandLandTypeList.SelectedValue) AndAlso Not GrasslandLandTypeList.SelectedValue.Equals(Guid.Empty) Then _LookupDatabase.AddInParameter(cmd, "@LandTypeID", DbType.Guid, GrasslandLandTypeList.SelectedValue)
 
                     Me.LanduseTab.Visibility = Telerik.WinControls.ElementVisibility.Visible
                 Case "crop land"
@@ -1089,6 +1085,7 @@ Public Class LandUseDataEntry
             If id.Equals(System.Guid.Empty) Then Return
             Dim bs As New LandUseBasis(id, Me._LandUseProjectID)
             bs.ShowDialog()
+            bs.Dispose()
 
         Catch ex As Exception
             Utility.handleError(ex, "Open Basis for Value")
