@@ -342,7 +342,8 @@ Public Class LandUseDataEntryNew
         Else
             MineralSoilSOCref = CDec(Me.PoolsGrid.Rows(1).Cells("UserData").Value)
             LandUseDistFactor = CDec(Me.PoolsGrid.Rows(2).Cells("UserData").Value)
-            GrasslandTotalCarbon = CDec(Me.PoolsGrid.Rows(3).Cells("UserData").Value)
+            TotalSoilCarbon = CDec(Me.PoolsGrid.Rows(3).Cells("UserData").Value)
+            GrasslandTotalCarbon = CDec(Me.PoolsGrid.Rows(4).Cells("UserData").Value)
         End If
 
         'lett's calculate
@@ -724,6 +725,8 @@ Public Class LandUseDataEntryNew
     End Sub
     Private Sub LoadLists(ByVal SelectBlank As Boolean)
         Dim dt As DataTable
+        Dim wasLoading As Boolean = _Loading
+        _Loading = True
         ' The sort is set on the table's shared DefaultView and stays there. ToTable(True, ...)
         ' keeps distinct ID and name pairs, so a type that appears in many lookup rows is listed
         ' once.
@@ -741,6 +744,11 @@ Public Class LandUseDataEntryNew
         dt = _LanduseLookups.Tables(0).DefaultView.ToTable(True, "DomainID", "Domain")
         Me.DomainList.DataSource = dt
         Me.DomainList.Enabled = (dt.Rows.Count > 1)
+        If Not SelectBlank Then
+            If ComboConatins(LandUseTypeList, _ListValues("LandUseTypeList")) Then LandUseTypeList.SelectedValue = _ListValues("LandUseTypeList")
+            If ComboConatins(DomainList, _ListValues("DomainList")) Then DomainList.SelectedValue = _ListValues("DomainList")
+        End If
+        _Loading = wasLoading
     End Sub
     Private Sub SaveListValues()
         ' Converting Nothing to Guid gives Guid.Empty, so an unselected list is stored as
