@@ -62,6 +62,7 @@ Public Class LandUseSummary
 
             If ProjectsGridView.SelectedRows.Count > 0 Then
                 ' Tell data form which row is selected (by Id) so the correct Id table is populated with data
+                If _DataEntryForm IsNot Nothing Then _DataEntryForm.Dispose()
                 _DataEntryForm = New LandUseDataEntry(ProjectsGridView.SelectedRows(0).Cells("LandUseProjectID").Value)
                 ' The wait cursor is reset before the modal dialog so it does not stay on while
                 ' the user edits.
@@ -131,6 +132,7 @@ Public Class LandUseSummary
     End Sub
 
     Sub CreateNewArea()
+        If _DataEntryForm IsNot Nothing Then _DataEntryForm.Dispose()
         _DataEntryForm = New LandUseDataEntry()
         _DataEntryForm.LandUseProjectID = Guid.Empty
         ' Bring up dialog box
