@@ -98,11 +98,11 @@ Public Class ModelList
             Dim selectedModelId As Guid = CType(Me.ModelListBox.SelectedValue, Guid)
             _DataFacade.DeleteModel(selectedModelId)
             If selectedModelId = CarbonModeling.Utility.ModelID Then
-                Me._ModelID = CarbonModeling.Utility.ModelID
-                Me._ModelName = CarbonModeling.Utility.ModelName
-            Else
                 Me._ModelID = Guid.Empty
                 Me._ModelName = ""
+            Else
+                Me._ModelID = CarbonModeling.Utility.ModelID
+                Me._ModelName = CarbonModeling.Utility.ModelName
             End If
 
         End If
