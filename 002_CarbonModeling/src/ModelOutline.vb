@@ -66,8 +66,8 @@ Public Class ModelOutline
         Dim AboutF As New About
 
         Try
-            About.ShowDialog()
-            About.Dispose()
+            AboutF.ShowDialog()
+            AboutF.Dispose()
         Catch ex As Exception
             handleError(ex, "AboutMenuItem_Click")
         End Try
@@ -405,13 +405,14 @@ Public Class ModelOutline
                 Case MsgBoxResult.Yes
                     If IsDataPreviousVersion() Then
                         If OverwritePreviousVersionData() Then
-                            ' fileName here is this method's parameter, which hides the FileName
-                            ' property, so the flag is True whenever OpenFile was called without a
-                            ' path, not when the loaded model lacks a file name.
-                            SaveModelToFile(fileName.Equals(String.Empty))
+                            ' This method's parameter hides Utility.FileName, so the loaded
+                            ' model's file name is read through the module name.
+                            SaveModelToFile(Utility.FileName.Equals(String.Empty))
+                        Else
+                            Exit Sub
                         End If
                     Else
-                        SaveModelToFile(fileName.Equals(String.Empty))
+                        SaveModelToFile(Utility.FileName.Equals(String.Empty))
                     End If
                 Case MsgBoxResult.No
             End Select
