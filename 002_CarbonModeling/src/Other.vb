@@ -69,6 +69,7 @@ Public Class Other
         Dim CarbonInProductDetailID As Guid = DirectCast(row.Cells("CarbonInProductDetailID").Value, Guid)
         Dim PopUp As New CarbonInProductsChemicals(CarbonInProductDetailID, CStr(row.Cells("Description").Value))
         PopUp.ShowDialog(Me.ParentForm)
+        PopUp.Dispose()
 
     End Sub
 
@@ -150,10 +151,14 @@ Public Class Other
     End Sub
 
     Private Sub FuelsGrid_CellEndEdit(ByVal sender As Object, ByVal e As GridViewCellEventArgs) Handles FuelsGrid.CellEndEdit
-        Dim CarbonInFuelDetailID As Guid = DirectCast(FuelsGrid.Rows(e.RowIndex).Cells("FuelLookupID").Value, Guid)
-        Dim WastePreCombustionEmissionFactors As Decimal = CType(FuelsGrid.Rows(e.RowIndex).Cells("PrecombustionEmissionFactors").Value, Decimal)
-        _DataFacade.EmissionFuel_UpdatePreCombFactor(Utility.ModelID, CarbonInFuelDetailID, WastePreCombustionEmissionFactors)
-        LoadGrids()
+        Try
+            Dim CarbonInFuelDetailID As Guid = DirectCast(FuelsGrid.Rows(e.RowIndex).Cells("FuelLookupID").Value, Guid)
+            Dim WastePreCombustionEmissionFactors As Decimal = CType(FuelsGrid.Rows(e.RowIndex).Cells("PrecombustionEmissionFactors").Value, Decimal)
+            _DataFacade.EmissionFuel_UpdatePreCombFactor(Utility.ModelID, CarbonInFuelDetailID, WastePreCombustionEmissionFactors)
+            LoadGrids()
+        Catch ex As Exception
+            Utility.handleError(ex, "FuelsGrid_CellEndEdit")
+        End Try
     End Sub
 
     Private Sub NotesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotesToolStripMenuItem1.Click
