@@ -9,6 +9,7 @@ Partial Public Class SummaryGate
     ''' Each summary control uses its own DataFacade for project and note queries.
     ''' </summary>
     Private _DataFacade As New DataFacade.DataFacade
+    Private _NotesComplete As Boolean
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -192,6 +193,7 @@ Partial Public Class SummaryGate
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         'Need to enable the buttons again.
         DisableForSummary(True)
+        If e.Error IsNot Nothing Then Utility.handleError(e.Error, "Report generation")
     End Sub
 
 #End Region
@@ -345,6 +347,7 @@ Partial Public Class SummaryGate
 
 
     Private Sub UploadButton_Click(sender As System.Object, e As System.EventArgs)
+        Dim savename As String = String.Empty
         Try
             If MsgBoxResult.No = MsgBox("Do you wish to upload your data to our secure server?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Upload Data?") _
                 Then Exit Sub
@@ -354,8 +357,7 @@ Partial Public Class SummaryGate
             'Need to export and save the file
 
             Dim filename As String = CarbonModeling.Utility.ModelName & Guid.NewGuid.ToString
-            Dim savename As String = System.Windows.Forms.Application.StartupPath & "\" & filename & ".fps"
-            savename = savename.Replace(" ", "_")
+            savename = System.Windows.Forms.Application.StartupPath & "\" & filename.Replace(" ", "_") & ".fps"
 
             Utility.SaveExportFile(savename, Utility.GetExportData)
             'Upload file
@@ -376,6 +378,7 @@ Partial Public Class SummaryGate
             MsgBox(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
+            If savename.Length > 0 AndAlso IO.File.Exists(savename) Then IO.File.Delete(savename)
         End Try
 
     End Sub
@@ -394,9 +397,9 @@ Partial Public Class SummaryGate
                 msg = "* You must enter a value for wood percentage of products listed on the summary screen." & vbCrLf
             End If
 
-            If Not AllNotesEntered() Then
+            If Not AllNotesEntered() AndAlso Not _NotesComplete Then
                 msg = msg & "* Notes are missing for the items listed on the summary screen." & vbCrLf & _
-                 "  Please enter notes for the indicated sections."
+                 "  Please enter notes for the indicated sections." & vbCrLf
             End If
 
             'This should never happen.
@@ -423,6 +426,7 @@ Partial Public Class SummaryGate
             End If
 
         Catch ex As Exception
+            If Not BackgroundWorker1.IsBusy Then DisableForSummary(True)
             CarbonModeling.Utility.handleError(ex, "Report button click")
         End Try
 
@@ -438,6 +442,7 @@ Partial Public Class SummaryGate
     End Sub
 
     Private Sub UploadDataToFICATWebsiteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UploadDataToFICATWebsiteMenuItem.Click
+        Dim savename As String = String.Empty
         Try
             ' Exit Sub inside Try still runs Finally, so the cursor is reset even when the user
             ' declines.
@@ -449,7 +454,7 @@ Partial Public Class SummaryGate
             'Need to export and save the file
 
             Dim filename As String = CarbonModeling.Utility.ModelName & Guid.NewGuid.ToString
-            Dim savename As String = System.Windows.Forms.Application.StartupPath & "\" & filename & ".fps"
+            savename = System.Windows.Forms.Application.StartupPath & "\" & filename & ".fps"
 
             Utility.SaveExportFile(savename, Utility.GetExportData)
             'Upload file
@@ -475,6 +480,7 @@ Partial Public Class SummaryGate
             MsgBox(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
+            If savename.Length > 0 AndAlso IO.File.Exists(savename) Then IO.File.Delete(savename)
         End Try
 
     End Sub
@@ -515,12 +521,14 @@ Partial Public Class SummaryGate
     Private Function AllNotesEntered() As Boolean
         Dim NotePresent As Boolean = True
         Dim AllNotesPresent As Boolean = True
+        Dim elementRows As Integer = 0
         'Select all the notes for this model.
         Dim NoteTable As DataTable = _DataFacade.Note_S(Utility.ModelID, "")
 
         For Each mRow As DataRow In NoteTable.Rows
             'Need to look at each note - look at the element name. Use a case statement to figure out which note is missing.
             NotePresent = CType(mRow.Item("Note").ToString.Length.Equals(0), Boolean) AndAlso Not mRow.Item("Element").Equals(Utility.Elements.Summary.ToString)
+            If Not mRow.Item("Element").Equals(Utility.Elements.Summary.ToString) Then elementRows += 1
             If AllNotesPresent And NotePresent Then
                 AllNotesPresent = False ' One note is empty so all notes can't be entered
             End If
@@ -555,10 +563,12 @@ Partial Public Class SummaryGate
         ' the notes can not be all present if there are fewer than 11 rows
         If AllNotesPresent Then
             ' Only elements that have a row are checked above, so a missing row counts as missing
-            ' only through this count. With ten rows all filled in, this returns False. The label
-            ' of the absent element keeps whatever visibility it already had.
-            AllNotesPresent = NoteTable.Rows.Count >= 11
+            ' only through this count, which leaves out Summary rows. With ten element rows all
+            ' filled in, this returns False. The label of the absent element keeps whatever
+            ' visibility it already had.
+            AllNotesPresent = elementRows >= 11
         End If
+        _NotesComplete = AllNotesPresent
 
         ' Wood percentage has not been entered then the all notes entered flag is always false
         If AllNotesPresent Then
