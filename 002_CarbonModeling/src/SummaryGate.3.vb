@@ -127,8 +127,8 @@ Partial Public Class SummaryGate
 
 
         ' This runs after both branches and reads the fire factor text columns written above, so
-        ' it must stay after them. Outside the three intensity labels, Quantity must be nonzero,
-        ' because Decimal division by zero throws.
+        ' it must stay after them. Outside the three intensity labels, a zero Quantity gives a
+        ' per-unit value of zero.
         myTempRow("FireEmissionsPerUnitText") = GetFireEmissionsPerUnit(myTempRow)
         ' Despite the name, this is the row total in kg: per unit × quantity. For example, 7.98 ×
         ' 100 gives 798, and the next line turns that into 0.798 tonnes.
@@ -165,9 +165,13 @@ Partial Public Class SummaryGate
                 ' and 298, 10 tonnes burned and quantity 100: (50 + 29.8) × 0.1 = 7.98. The inputs
                 ' are the formatted text columns, so any rounding from FormatForReport carries
                 ' into the result.
-                totalEmissionspound = Utility.FormatForReport(((CDec(tempRow.Item("FireEmissionFactorCH4Text")) * CDec(factors.Rows(0).Item("GwpMethane"))) + _
+                If CDec(tempRow.Item("Quantity")) = 0 Then
+                    totalEmissionspound = Utility.FormatForReport(Decimal.Zero)
+                Else
+                    totalEmissionspound = Utility.FormatForReport(((CDec(tempRow.Item("FireEmissionFactorCH4Text")) * CDec(factors.Rows(0).Item("GwpMethane"))) + _
                                                                (CDec(tempRow.Item("FireEmissionFactorN2OText")) * CDec(factors.Rows(0).Item("GwpNitrous")))) * _
                                                                (CDec(tempRow.Item("FireTonnesBurnedText")) / CDec(tempRow.Item("Quantity"))))
+                End If
         End Select
         Return totalEmissionspound
     End Function
@@ -191,7 +195,11 @@ Partial Public Class SummaryGate
                 ' The total in kg is divided by quantity. For example, 2500 kg over a quantity of
                 ' 500 gives 5 per unit. This relies on the kg column being filled first by
                 ' CalculateChemicalValues.
-                chemicalEmissions = Utility.FormatForReport((CDec(tempRow.Item("ChemicalEmissionsKgCO2EqText") / CDec(tempRow.Item("Quantity")))))
+                If CDec(tempRow.Item("Quantity")) = 0 Then
+                    chemicalEmissions = Utility.FormatForReport(Decimal.Zero)
+                Else
+                    chemicalEmissions = Utility.FormatForReport((CDec(tempRow.Item("ChemicalEmissionsKgCO2EqText") / CDec(tempRow.Item("Quantity")))))
+                End If
         End Select
         Return chemicalEmissions
 
