@@ -65,7 +65,7 @@ Partial Public Class SummaryGate
         End If
 
         _EmissionIndirectTotal += IndirectUseTotal
-        _EmissionIndirectTotal += DirectUseTotal
+        _EmissionDirectTotal += DirectUseTotal
         _EmissionTotal += (DirectUseTotal + IndirectUseTotal)
     End Sub
 
