@@ -39,6 +39,7 @@ Partial Public Class SummaryGrave
         ' This runs on the UI thread once GenerateReport returns or throws, so the tabs are
         ' unlocked even when report writing fails.
         DisableForSummary(True)
+        If e.Error IsNot Nothing Then Utility.handleError(e.Error, "Report generation")
     End Sub
 
     Private Sub WoodEditLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WoodEditLabel.Click
@@ -88,7 +89,7 @@ Partial Public Class SummaryGrave
             If AllNotesEntered() = False Then
                 ' The messages add up, so the user sees every missing item at once rather than one
                 ' per click.
-                MissingInfo = MissingInfo & "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections."
+                MissingInfo = MissingInfo & "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections." & vbNewLine
             End If
 
             'check that project description is complete
@@ -100,7 +101,7 @@ Partial Public Class SummaryGrave
             ' The report starts only when none of the three checks found anything missing.
             If MissingInfo.Equals(String.Empty) Then
                 ' This locks the other tabs and shows the wait panel. The RunWorkerCompleted
-                ' handler is the only place shown that unlocks them again.
+                ' handler unlocks them again, or the handler below if the worker never starts.
                 DisableForSummary(False)
 
                 'Generate the uncertainty data.
@@ -125,6 +126,7 @@ Partial Public Class SummaryGrave
             End If
 
         Catch ex As Exception
+            If Not BackgroundWorker1.IsBusy Then DisableForSummary(True)
             Utility.handleError(ex, "Report button click")
         End Try
     End Sub
