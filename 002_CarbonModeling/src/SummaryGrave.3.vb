@@ -5,6 +5,8 @@ Partial Public Class SummaryGrave
     Inherits System.Windows.Forms.UserControl
     Implements SummaryInterface
 
+    Private _NotesComplete As Boolean
+
     Public Function GetSummaryDataset() As DataSet
         Dim summaryData As New DataSet
         summaryData.Tables.Add("Data")
@@ -85,6 +87,7 @@ Partial Public Class SummaryGrave
     End Sub
 
     Private Sub UploadButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim tempFile As String = String.Empty
         Try
             Dim done As New DoneDialogue
             ' Answering No leaves before any file is written, and the Finally block still resets
@@ -96,10 +99,9 @@ Partial Public Class SummaryGrave
             ' The GUID keeps each upload file name unique even when the same model is uploaded
             ' repeatedly.
             Dim temp As String = ModelName & Guid.NewGuid.ToString()
-            Dim tempFile As String = Application.StartupPath & "\" & temp & ".fps"
-            ' Spaces are replaced in the whole path, so the local name matches the underscore name
+            ' Spaces are replaced in the file name, so the local name matches the underscore name
             ' used in the upload URL.
-            tempFile = tempFile.Replace(" ", "_")
+            tempFile = Application.StartupPath & "\" & temp.Replace(" ", "_") & ".fps"
             SaveExportFile(tempFile, GetExportData())
 
             Dim client As New Net.WebClient()
@@ -121,6 +123,7 @@ Partial Public Class SummaryGrave
             MsgBox(ex.Message)
         Finally
             Cursor = Cursors.Default
+            If tempFile.Length > 0 AndAlso IO.File.Exists(tempFile) Then IO.File.Delete(tempFile)
         End Try
     End Sub
 
@@ -204,9 +207,9 @@ Partial Public Class SummaryGrave
             If IsDBNull(myTable.Rows(0)("WoodPercentage")) Then
                 errorMessage = "* You must enter a value for wood percentage of products listed on the summary screen." & vbNewLine
             End If
-            ' The notes check also fails on a missing wood percentage or description, so those can
-            ' be reported twice.
-            If Not AllNotesEntered() Then
+            ' The notes check also fails on a missing wood percentage or description, so the notes
+            ' message depends only on the notes part of that check.
+            If Not AllNotesEntered() AndAlso Not _NotesComplete Then
                 errorMessage &= "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections."
             End If
 
@@ -240,6 +243,7 @@ Partial Public Class SummaryGrave
     End Sub
 
     Private Sub UploadDataToFICATWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadDataToFICATWebsiteToolStripMenuItem.Click
+        Dim tempFile As String = String.Empty
         Try
             If MsgBoxResult.No = MsgBox("Do you wish to upload your data to our secure server?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Upload Data?") Then Exit Sub
 
@@ -248,7 +252,7 @@ Partial Public Class SummaryGrave
             Dim temp As String = ModelName & Guid.NewGuid.ToString
             ' Unlike the Upload button, this path keeps spaces in the local file name and replaces
             ' them only in the URL.
-            Dim tempFile As String = String.Concat(Application.StartupPath, "\", temp, ".fps")
+            tempFile = String.Concat(Application.StartupPath, "\", temp, ".fps")
             SaveExportFile(tempFile, GetExportData)
             Dim client As New Net.WebClient
             client.Credentials = New System.Net.NetworkCredential("<upload-user>", "<upload-password>")
@@ -265,6 +269,7 @@ Partial Public Class SummaryGrave
             MsgBox(ex.Message)
         Finally
             Cursor = Cursors.Default
+            If tempFile.Length > 0 AndAlso IO.File.Exists(tempFile) Then IO.File.Delete(tempFile)
         End Try
     End Sub
 #Region "Checks for Errors"
@@ -294,12 +299,14 @@ Partial Public Class SummaryGrave
     Private Function AllNotesEntered() As Boolean
         Dim allNotes As Boolean = True
         Dim ValueDataNotes As Boolean = True
+        Dim elementRows As Integer = 0
         Dim noteRows As DataTable = _DataFacade.Note_S(ModelID, String.Empty)
         For Each noteRow As DataRow In noteRows.Rows
             ' allNotes is True when this note is EMPTY. Each marker label below is therefore shown
             ' exactly when its section still lacks a note.
             allNotes = noteRow("Note").ToString.Length.Equals(0)
             If noteRow("Element") <> Elements.Summary.ToString Then
+                elementRows += 1
                 ' The result becomes False at the first empty note of any element other than
                 ' Summary, and never turns back to True.
                 If ValueDataNotes And allNotes Then
@@ -331,9 +338,10 @@ Partial Public Class SummaryGrave
                 End Select
             End If
         Next
-        ' The count includes Summary rows too. An element with no note row at all keeps its marker
+        ' The count excludes Summary rows. An element with no note row at all keeps its marker
         ' visibility unchanged and only fails through this count.
-        If ValueDataNotes Then ValueDataNotes = noteRows.Rows.Count >= 11
+        If ValueDataNotes Then ValueDataNotes = elementRows >= 11
+        _NotesComplete = ValueDataNotes
 
         ' This function also decides the report gate. It fails when wood percentage or description
         ' is missing, even if every note is present, and it toggles marker labels as a side
