@@ -121,9 +121,9 @@ Partial Public Class SummaryGrave
                 table = Utility.AddTextFieldsToTable(table)
                 For Each row As DataRow In table.Rows
                     If Not table.Columns.Contains("UseCalculator") OrElse row.Item("UseCalculator") = 0 Then
-                        If Not table.Columns.Contains("DefaultChemicalFactorText") Then row.Item("DefaultChemicalFactorText") = "N/A"
-                        If Not table.Columns.Contains("ChemicalFactorText") Then row.Item("ChemicalFactorText") = "N/A"
-                        If Not table.Columns.Contains("ChemicalQuantityText") Then row.Item("ChemicalQuantityText") = "N/A"
+                        If table.Columns.Contains("DefaultChemicalFactorText") Then row.Item("DefaultChemicalFactorText") = "N/A"
+                        If table.Columns.Contains("ChemicalFactorText") Then row.Item("ChemicalFactorText") = "N/A"
+                        If table.Columns.Contains("ChemicalQuantityText") Then row.Item("ChemicalQuantityText") = "N/A"
                     End If
 
                     ' The comparison uses the report formatting, so differences smaller than the
