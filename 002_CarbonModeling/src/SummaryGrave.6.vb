@@ -66,7 +66,7 @@ Partial Public Class SummaryGrave
         End If
 
         _EmissionIndirectTotal += indirectdec
-        _EmissionIndirectTotal += directdec
+        _EmissionDirectTotal += directdec
         _EmissionTotal += directdec + indirectdec
 
 
