@@ -59,12 +59,16 @@ Public Class Uncertainty
 
 #Region "Calculations"
     Private Sub UncertaintyGrid_CellEndEdit(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles UncertaintyGrid.CellEndEdit
-        ' Only the edited row is recalculated, because the other rows' multipliers have not
-        ' changed.
-        CalculateRow(e.RowIndex)
-        ' Every edit writes all rows' user multipliers back, so nothing is left unsaved when
-        ' Refresh reloads the table.
-        SaveData()
+        Try
+            ' Only the edited row is recalculated, because the other rows' multipliers have not
+            ' changed.
+            CalculateRow(e.RowIndex)
+            ' Every edit writes all rows' user multipliers back, so nothing is left unsaved when
+            ' Refresh reloads the table.
+            SaveData()
+        Catch ex As Exception
+            handleError(ex, "UncertaintyGrid_CellEndEdit")
+        End Try
     End Sub
 #End Region
 
