@@ -388,7 +388,11 @@ Public Class WoodProdutionCalculator
 
     Private Sub GHGGrid_CellEndEdit(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles GHGGrid.CellEndEdit
         ' Edits to the GHG factors are saved through the fire update, which reads them from row 0.
-        UpdateFire()
+        Try
+            UpdateFire()
+        Catch ex As Exception
+            handleError(ex, "GHG grid end edit")
+        End Try
     End Sub
 
     Private Sub FuelGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FuelGrid.Click
