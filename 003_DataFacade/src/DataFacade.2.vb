@@ -360,6 +360,7 @@ Partial Public Class DataFacade
         If FireEmissions.Equals(Decimal.MinValue) = False Then _LookupDatabase.AddInParameter(_sqlCommand, "@FireEmissions", DbType.Decimal, FireEmissions)
         If ChemicalEmissions.Equals(Decimal.MinValue) = False Then _LookupDatabase.AddInParameter(_sqlCommand, "@ChemicalEmissions", DbType.Decimal, ChemicalEmissions)
         If EmissionFactor.Equals(Decimal.MinValue) = False Then _LookupDatabase.AddInParameter(_sqlCommand, "@EmissionFactor", DbType.Decimal, EmissionFactor)
+        If TotalEmissions.Equals(Decimal.MinValue) = False Then _LookupDatabase.AddInParameter(_sqlCommand, "@TotalEmissions", DbType.Decimal, TotalEmissions)
         ' TriState.UseDefault leaves @UseCalculator off, and the other two values are sent.
         If UseCalculator <> TriState.UseDefault Then _LookupDatabase.AddInParameter(_sqlCommand, "@UseCalculator", DbType.Boolean, UseCalculator)
         ' intensityID must be a Guid in text form. New Guid throws FormatException for any other
