@@ -241,6 +241,7 @@ Public Class DataFacade
 
     Public Function GetForestCalculations(ByVal ProjectID As Guid) As DataSet
         Dim _sqlCommand As DbCommand = _LookupDatabase.GetStoredProcCommand("GetLandUseCalculation_S_Project")
+        _LookupDatabase.AddInParameter(_sqlCommand, "@LandUseProjectID", DbType.Guid, ProjectID)
         Return CarbonDatabase.ExecuteDataSet(_sqlCommand) 'Get all data into dataset scheme
     End Function
 
@@ -326,7 +327,7 @@ Public Class DataFacade
             _LookupDatabase.AddInParameter(_sqlCommand, "@LitterMoistureTypeID", DbType.Guid, LitterMoistureTypeID)
         End If
 
-        _LookupDatabase.AddInParameter(_sqlCommand, "@Format", DbType.Int16, 1)
+        _LookupDatabase.AddInParameter(_sqlCommand, "@Format", DbType.Int16, Format)
         Return CarbonDatabase.ExecuteDataSet(_sqlCommand) 'Get all data into dataset scheme
     End Function
 
