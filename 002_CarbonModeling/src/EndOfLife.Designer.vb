@@ -31,7 +31,7 @@ Partial Class EndOfLife
         Dim GridViewDecimalColumn6 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
         Dim GridViewComboBoxColumn2 As Telerik.WinControls.UI.GridViewComboBoxColumn = New Telerik.WinControls.UI.GridViewComboBoxColumn()
         Dim GridViewTextBoxColumn4 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
-        Dim GridViewDecimalColumn7 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
+        Dim GridViewTextBoxColumn5 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
         Dim GridViewDecimalColumn8 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
         Dim ThemeSource1 As Telerik.WinControls.ThemeSource = New Telerik.WinControls.ThemeSource()
         Me.EmissionsGrid = New Telerik.WinControls.UI.RadGridView()
@@ -257,19 +257,19 @@ Partial Class EndOfLife
         Me.TotalsGrid.MasterGridViewTemplate.AllowRowResize = False
         Me.TotalsGrid.MasterGridViewTemplate.AutoExpandGroups = True
         Me.TotalsGrid.MasterGridViewTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
-        GridViewDecimalColumn7.DataType = GetType(Decimal)
-        GridViewDecimalColumn7.FieldName = "Description"
-        GridViewDecimalColumn7.HeaderText = "Material"
-        GridViewDecimalColumn7.UniqueName = "Description"
-        GridViewDecimalColumn7.Width = 393
-        GridViewDecimalColumn7.WrapText = True
+        GridViewTextBoxColumn5.DataType = GetType(String)
+        GridViewTextBoxColumn5.FieldName = "Description"
+        GridViewTextBoxColumn5.HeaderText = "Material"
+        GridViewTextBoxColumn5.UniqueName = "Description"
+        GridViewTextBoxColumn5.Width = 393
+        GridViewTextBoxColumn5.WrapText = True
         GridViewDecimalColumn8.DataType = GetType(Decimal)
         GridViewDecimalColumn8.FieldName = "MethaneEmissions"
         GridViewDecimalColumn8.HeaderText = "CH4 emissions  (tonnes CO2 eq./yr)"
         GridViewDecimalColumn8.UniqueName = "MethaneEmissions"
         GridViewDecimalColumn8.Width = 393
         GridViewDecimalColumn8.WrapText = True
-        Me.TotalsGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn7)
+        Me.TotalsGrid.MasterGridViewTemplate.Columns.Add(GridViewTextBoxColumn5)
         Me.TotalsGrid.MasterGridViewTemplate.Columns.Add(GridViewDecimalColumn8)
         Me.TotalsGrid.MasterGridViewTemplate.EnableGrouping = False
         Me.TotalsGrid.MasterGridViewTemplate.EnableSorting = False
