@@ -344,6 +344,7 @@ Public Class Avoided
                 ' mode 1.
                 frm = New AvoidedEmissions(CType(0, AvoidedEmissions.AvoidedMode), CType(RecycledGrid.Rows(sdr.RowIndex).Cells("AvoidedRecycledID").Value, Guid))
                 frm.ShowDialog(Me.ParentForm)
+                frm.Dispose()
 
                 ' refresh
                 LoadGrids()
@@ -618,6 +619,7 @@ Public Class Avoided
                                                 CType(Me.CombustionGrid.Rows(sdr.RowIndex).Cells("CarbonInProductDetailID").Value, Guid))
                 ' After the dialog closes, only the combustion grid and its summary are reloaded.
                 frm.ShowDialog(Me.ParentForm)
+                frm.Dispose()
 
                 ' refresh
                 LoadCombustionGrid()
