@@ -157,6 +157,7 @@ Public Class EmissionsManufacturing
         Try
             Me.Cursor = Cursors.WaitCursor
             biomassMessage.ShowDialog()
+            biomassMessage.Dispose()
 
         Catch ex As Exception
             Utility.handleError(ex, "Link Click")
