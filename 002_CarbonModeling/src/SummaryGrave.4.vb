@@ -62,10 +62,12 @@ Partial Public Class SummaryGrave
             GetFireEmissionsPerUnit = Utility.FormatForReport(5)
         ElseIf fuelIntensityTest = "High Management Intensity" Then
             GetFireEmissionsPerUnit = Utility.FormatForReport(10)
+        ElseIf CDec(tempRow("Quantity")) = 0 Then
+            GetFireEmissionsPerUnit = Utility.FormatForReport(0)
         Else
             ' Per unit = (CH4 factor × GWP methane + N2O factor × GWP nitrous) × tonnes burned /
             ' Quantity. It reads the formatted Text columns, so CalculateFireValues must fill them
-            ' first. A Quantity of zero throws DivideByZeroException.
+            ' first.
             GetFireEmissionsPerUnit = Utility.FormatForReport((((CDec(tempRow("FireEmissionFactorCH4Text")) * CDec(SequestrationData.Rows(0).Item("GwpMethane"))) + (CDec(tempRow("FireEmissionFactorN2OText")) * CDec(SequestrationData.Rows(0).Item("GwpNitrous")))) * (CDec(tempRow("FireTonnesBurnedText")) / CDec(tempRow("Quantity")))))
         End If
 
@@ -80,6 +82,8 @@ Partial Public Class SummaryGrave
             GetChemicalEmissionsPerUnit = Utility.FormatForReport(5)
         ElseIf fuelIntensityTest = "High Management Intensity" Then
             GetChemicalEmissionsPerUnit = Utility.FormatForReport(10)
+        ElseIf CDec(tempRow("Quantity")) = 0 Then
+            GetChemicalEmissionsPerUnit = Utility.FormatForReport(0)
         Else
             GetChemicalEmissionsPerUnit = Utility.FormatForReport(CDec(tempRow("ChemicalEmissionsKgCO2EqText") / CDec(tempRow("Quantity"))))
         End If
