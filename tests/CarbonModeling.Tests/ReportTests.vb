@@ -62,6 +62,7 @@ Public Class ReportTests
 				Sub() Screen.Run(summary, "GenerateReportToolStripMenuItem_Click", summary, EventArgs.Empty))
 			Assert.Single(messages)
 			Assert.DoesNotContain("wood percentage", messages(0))
+			Assert.DoesNotContain("Notes are missing", messages(0))
 			Assert.Contains("* You must enter a description", messages(0))
 			Assert.False(File.Exists(ReportFile()))
 		Finally
@@ -81,6 +82,9 @@ Public Class ReportTests
 		Try
 			CompleteNotes(model)
 			_DataFacade.Model_Update(model, 60, Guid.Empty, Guid.Empty, Decimal.MinValue, Decimal.MinValue, "", "Mill project described")
+			' A wood source just added, its quantity still 0.
+			_DataFacade.FiberProduction_Insert(SummaryTests.LookupID(_DataFacade, "FIBERTYPE", "VIRGIN"), "Stumpage",
+				SummaryTests.LookupID(_DataFacade, "OWNERSHIP", "OWNED"), 0, 0, 0, 0, 0, model)
 			File.Delete(ReportFile())
 			Dim summary As UserControl = If(boundary = "CRADLETOGATE", CType(New SummaryGate, UserControl), New SummaryGrave)
 			' As Generate Report does before its worker writes the report.
@@ -91,7 +95,7 @@ Public Class ReportTests
 			Dim text As String = PdfText(ReportFile())
 			For Each expected As String In {"FICAT Project Report", "Report " & boundary, "Mill project described", "Note on Manufacturing",
 					"Element 1: Forest Carbon", "Element 3: Manufacturing Emissions", "Boiler", "Dryer", "1000", "Grid power",
-					"Element 7: Transportation", "Logs", "Heat sold", "Summary of Results", "Emissions associated with manufacturing", "1040",
+					"Element 7: Transportation", "Logs", "Stumpage", "Heat sold", "Summary of Results", "Emissions associated with manufacturing", "1040",
 					"Appendix A", "Evaluation only"}
 				Assert.Contains(expected, text)
 			Next

@@ -71,6 +71,19 @@ Public Class SummaryTests
 			Assert.Equal("20", Figure(summary, "BiomassTotalLabel"))
 			Assert.Equal("40", labels.AvoidedTotalLabel.Text)
 			Assert.Equal("40", Figure(summary, "AvoidedIndirectLabel"))
+
+			' Pellets burned on site in use: 500 t x (0.48 kg CH4 x 25 + 0.064 kg N2O x 298) / 1000 = 16 direct tonnes.
+			Dim pelletsGrade As Guid = CType(_DataFacade.GetProductDetail(Guid.Empty).Select("Description = 'Biomass Energy Product'")(0)("ProductGradeID"), Guid)
+			_DataFacade.ProductDetailUpdate(model, Guid.Empty, "Pellets", pelletsGrade, 500, 0.5D, 1, 0, 0,
+				0, Guid.Empty, 0, 0, 0, 0, 0, 0, Guid.Empty, Guid.Empty, Guid.Empty, Guid.Empty)
+			Dim pellets As Guid = CType(_DataFacade.GetCarbonInProductDataDetail(model).Select("Description = 'Pellets'")(0)("CarbonInProductDetailID"), Guid)
+			_DataFacade.ProductEOLEmissionTypeUpdate(pellets, Guid.Empty, Guid.Empty, LookupID(_DataFacade, "EMISSIONTYPE", "DIRECT"), LookupID(_DataFacade, "YESNO", "NO"))
+			other = Decimal.Round(CDec(_DataFacade.GetOtherTotal(model).Select("Description = 'Total'")(0)("UpTotal")), 0)
+			summary = New SummaryGrave
+			summary.RefreshCalcs()
+			Assert.Equal("16", Figure(summary, "ProdUseDirectLabel"))
+			Assert.Equal("1116", Figure(summary, "EmissionDirectLabel"))
+			Assert.Equal((400 + other).ToString, Figure(summary, "EmissionIndirectLabel"))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
@@ -117,6 +130,22 @@ Public Class SummaryTests
 			' The summary's own note (asked for by Export Summary) is not one of the elements' notes.
 			_DataFacade.Notes_Save(model, Utility.Elements.Summary.ToString, "")
 			Assert.True(CBool(Screen.Run(summary, "AllNotesEntered")))
+		Finally
+			_DataFacade.DeleteModel(model)
+		End Try
+
+		' Ten elements' notes and the summary's own note still leave one element without a note.
+		model = NewModelWithFigures(_DataFacade, "Summary notes, one missing", "CRADLETOGATE")
+		Try
+			_DataFacade.Model_Update(model, 75, Guid.Empty, Guid.Empty, Decimal.MinValue, Decimal.MinValue, "", "Described")
+			For Each element As Utility.Elements In {Utility.Elements.LandBasedCarbon, Utility.Elements.InProducts, Utility.Elements.Manufacturing,
+					Utility.Elements.Fiber, Utility.Elements.Other, Utility.Elements.Electricity, Utility.Elements.Transportation,
+					Utility.Elements.ProductUse, Utility.Elements.EndOfLife, Utility.Elements.Avoided, Utility.Elements.Summary}
+				_DataFacade.Notes_Save(model, element.ToString, "Note on " & element.ToString)
+			Next
+			Dim summary As New SummaryGate
+			summary.RefreshCalcs()
+			Assert.False(CBool(Screen.Run(summary, "AllNotesEntered")))
 		Finally
 			_DataFacade.DeleteModel(model)
 		End Try
