@@ -38,7 +38,6 @@ Partial Public Class SummaryGate
     End Sub
 
     Private Sub GetProdUse()
-        'the changes for issue 23
         Dim objTable As DataTable = _DataFacade.GetProductUse(ModelID).Tables(1)
         Dim rowArray() As DataRow = objTable.Select("Description = 'Indirect Total'")
         Dim IndirectUseTotal As Decimal = 0
