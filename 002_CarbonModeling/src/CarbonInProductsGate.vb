@@ -31,9 +31,9 @@ Public Class CarbonInProductsGate
 
     Private Sub WoodPercentageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WoodPercentageToolStripMenuItem.Click
         Try
-            Dim wupp As New WoodPercentagePopup
-            wupp.ShowDialog(Me)
-            wupp.Dispose()
+            Dim woodPercentForm As New WoodPercentagePopup
+            woodPercentForm.ShowDialog(Me)
+            woodPercentForm.Dispose()
         Catch ex As Exception
             handleError(ex, "Carbon in products")
         End Try

@@ -268,9 +268,9 @@ Public Class Electricity
         ' "Total" row.
         If TotalGridView.Columns("Description").ConditionalFormattingObjectList.Count = 0 Then
             TotalGridView.GridElement.BeginUpdate()
-            Dim foo1 As New ConditionalFormattingObject("TotalLine", ConditionTypes.Equal, "Total", String.Empty, True)
-            foo1.RowBackColor = Color.DarkKhaki
-            TotalGridView.Columns("Description").ConditionalFormattingObjectList.Add(foo1)
+            Dim totalLineFormat As New ConditionalFormattingObject("TotalLine", ConditionTypes.Equal, "Total", String.Empty, True)
+            totalLineFormat.RowBackColor = Color.DarkKhaki
+            TotalGridView.Columns("Description").ConditionalFormattingObjectList.Add(totalLineFormat)
             TotalGridView.GridElement.EndUpdate(True)
         End If
 
