@@ -340,9 +340,9 @@ Public Class Avoided
             Try
                 Me.Cursor = Cursors.WaitCursor
 
-                ' Mode 0 is used for recycled rows; the combustion grid opens the same dialog with
-                ' mode 1.
-                frm = New AvoidedEmissions(CType(0, AvoidedEmissions.AvoidedMode), CType(RecycledGrid.Rows(sdr.RowIndex).Cells("AvoidedRecycledID").Value, Guid))
+                ' Recycled rows open the dialog in Recycling mode; the combustion grid opens the same
+                ' dialog in Combustion mode.
+                frm = New AvoidedEmissions(AvoidedEmissions.AvoidedMode.Recycling, CType(RecycledGrid.Rows(sdr.RowIndex).Cells("AvoidedRecycledID").Value, Guid))
                 frm.ShowDialog(Me.ParentForm)
                 frm.Dispose()
 
@@ -615,7 +615,7 @@ Public Class Avoided
             If CType(CombustionGrid.SelectedRows(0).Cells("ProductDescription").Value, String) <> "Total" Then
 
                 ' open the screen
-                Dim frm As New AvoidedEmissions(CType(1, AvoidedEmissions.AvoidedMode), _
+                Dim frm As New AvoidedEmissions(AvoidedEmissions.AvoidedMode.Combustion, _
                                                 CType(Me.CombustionGrid.Rows(sdr.RowIndex).Cells("CarbonInProductDetailID").Value, Guid))
                 ' After the dialog closes, only the combustion grid and its summary are reloaded.
                 frm.ShowDialog(Me.ParentForm)

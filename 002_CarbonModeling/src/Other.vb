@@ -141,7 +141,7 @@ Public Class Other
                 RoundedResults = CDec(ProductsGrid.Rows(e.RowIndex).Cells("DefaultFactor").Value)
             End If
         End If
-        Dim CarbonInProductDetailID As New Guid(CType(ProductsGrid.Rows(e.RowIndex).Cells("CarbonInProductDetailID").Value, Object).ToString)
+        Dim CarbonInProductDetailID As New Guid(ProductsGrid.Rows(e.RowIndex).Cells("CarbonInProductDetailID").Value.ToString)
         ' Both the factor and the calculator choice are saved together on every edit of any cell
         ' in the row.
         _DataFacade.UpdateProductRoundedResults(Utility.ModelID, CarbonInProductDetailID, RoundedResults, CBool(ProductsGrid.Rows(e.RowIndex).Cells("UseCalculator").Value))

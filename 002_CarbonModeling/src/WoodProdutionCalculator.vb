@@ -168,23 +168,22 @@ Public Class WoodProdutionCalculator
     Private Sub WoodProdutionCalculator_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim message As String = "Do you want to use the calculator values?"
         Dim result = (MsgBoxResult.Yes = MsgBox(message, MsgBoxStyle.YesNo, "Use Calculator?"))
-        ' IIf(result, ...) is always True in this branch and always False in the Else branch. On
-        ' No, the emission values captured when the form opened are written back with the original
-        ' IntensityID.
+        ' On No, the emission values captured when the form opened are written back with the
+        ' original IntensityID.
         If result Then
 
             _DataFacade.FiberProduction_Update( _
                 _FiberProductionID, _
                 Guid.Empty, _
                 "", -1, -1, -1, -1, -1, -1, _
-                CType(IIf(result, TriState.True, TriState.False), TriState), _
+                TriState.True, _
                 Guid.Empty.ToString())
         Else
             _DataFacade.FiberProduction_Update( _
                 _FiberProductionID, _
                 Guid.Empty, _
                 "", -1, _FossilFuelEmissions, _FireEmissions, _ChemicalEmissions, -1, _TotalEmissions, _
-                CType(IIf(result, TriState.True, TriState.False), TriState), _
+                TriState.False, _
                 m_IntensityID.ToString())
         End If
     End Sub
