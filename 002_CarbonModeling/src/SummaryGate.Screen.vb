@@ -347,7 +347,6 @@ Partial Public Class SummaryGate
 
 
     Private Sub UploadButton_Click(sender As System.Object, e As System.EventArgs)
-        Dim savename As String = String.Empty
         Try
             If MsgBoxResult.No = MsgBox("Do you wish to upload your data to our secure server?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Upload Data?") _
                 Then Exit Sub
@@ -357,7 +356,7 @@ Partial Public Class SummaryGate
             'Need to export and save the file
 
             Dim filename As String = CarbonModeling.Utility.ModelName & Guid.NewGuid.ToString
-            savename = System.Windows.Forms.Application.StartupPath & "\" & filename.Replace(" ", "_") & ".fps"
+            Dim savename As String = System.Windows.Forms.Application.StartupPath & "\" & filename.Replace(" ", "_") & ".fps"
 
             Utility.SaveExportFile(savename, Utility.GetExportData)
             'Upload file
@@ -378,7 +377,6 @@ Partial Public Class SummaryGate
             MsgBox(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
-            If savename.Length > 0 AndAlso IO.File.Exists(savename) Then IO.File.Delete(savename)
         End Try
 
     End Sub

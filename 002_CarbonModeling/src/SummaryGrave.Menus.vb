@@ -210,7 +210,7 @@ Partial Public Class SummaryGrave
             ' The notes check also fails on a missing wood percentage or description, so the notes
             ' message depends only on the notes part of that check.
             If Not AllNotesEntered() AndAlso Not _NotesComplete Then
-                errorMessage &= "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections."
+                errorMessage &= "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections." & vbNewLine
             End If
 
             ' Whitespace-only descriptions count as missing here.
@@ -230,6 +230,7 @@ Partial Public Class SummaryGrave
                 MsgBox(errorMessage, MsgBoxStyle.Information, "Missing Items")
             End If
         Catch ex As Exception
+            If Not BackgroundWorker1.IsBusy Then DisableForSummary(True)
             handleError(ex, "Report button click")
         End Try
     End Sub

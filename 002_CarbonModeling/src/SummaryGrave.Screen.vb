@@ -86,7 +86,7 @@ Partial Public Class SummaryGrave
             If IsDBNull(ProjectsTable.Rows(0).Item("WoodPercentage")) Then
                 MissingInfo = "* You must enter a value for wood percentage of products listed on the summary screen." & vbNewLine
             End If
-            If AllNotesEntered() = False AndAlso Not _NotesComplete Then
+            If AllNotesEntered() = False Then
                 ' The messages add up, so the user sees every missing item at once rather than one
                 ' per click.
                 MissingInfo = MissingInfo & "* Notes are missing for the items listed on the summary screen." & vbNewLine & "  Please enter notes for the indicated sections." & vbNewLine
