@@ -361,7 +361,7 @@ Partial Public Class SummaryGate
             Utility.SaveExportFile(savename, Utility.GetExportData)
             'Upload file
             Dim wClient As New WebClient()
-            wClient.Credentials = New NetworkCredential("UPLOAD_USER", "UPLOAD_PASSWORD")
+            wClient.Credentials = New NetworkCredential(ConfigurationManager.AppSettings("UploadUser"), ConfigurationManager.AppSettings("UploadPassword"))
 
             wClient.Headers.Add("Content-Type", "text/*")
             Dim uriadd As String = ConfigurationManager.AppSettings("UploadURL") & CarbonModeling.Utility.ModelName.Replace(" ", "_") & ".fps"
@@ -457,7 +457,7 @@ Partial Public Class SummaryGate
             Utility.SaveExportFile(savename, Utility.GetExportData)
             'Upload file
             Dim wClient As New WebClient()
-            wClient.Credentials = New NetworkCredential("UPLOAD_USER", "UPLOAD_PASSWORD")
+            wClient.Credentials = New NetworkCredential(ConfigurationManager.AppSettings("UploadUser"), ConfigurationManager.AppSettings("UploadPassword"))
 
             wClient.Headers.Add("Content-Type", "text/*")
             ' The upload name uses only the model name with spaces replaced, so uploading the same

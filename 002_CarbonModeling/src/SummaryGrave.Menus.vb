@@ -105,7 +105,7 @@ Partial Public Class SummaryGrave
             SaveExportFile(tempFile, GetExportData())
 
             Dim client As New Net.WebClient()
-            client.Credentials = New System.Net.NetworkCredential("<upload-user>", "<upload-password>")
+            client.Credentials = New System.Net.NetworkCredential(ConfigurationManager.AppSettings("UploadUser"), ConfigurationManager.AppSettings("UploadPassword"))
             client.Headers.Add("Content-Type", "text/*")
 
             ' The server file name is UploadURL followed by the model name plus GUID, with
@@ -256,7 +256,7 @@ Partial Public Class SummaryGrave
             tempFile = String.Concat(Application.StartupPath, "\", temp, ".fps")
             SaveExportFile(tempFile, GetExportData)
             Dim client As New Net.WebClient
-            client.Credentials = New System.Net.NetworkCredential("<upload-user>", "<upload-password>")
+            client.Credentials = New System.Net.NetworkCredential(ConfigurationManager.AppSettings("UploadUser"), ConfigurationManager.AppSettings("UploadPassword"))
 
             client.Headers.Add("Content-Type", "text/*")
             Dim bytes() As Byte = client.UploadFile(ConfigurationManager.AppSettings("UploadURL") & temp.Replace(" ", "_") & ".fps", tempFile)

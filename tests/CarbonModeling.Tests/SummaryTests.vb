@@ -188,19 +188,22 @@ Public Class SummaryTests
 
 	''' <summary>
 	''' Upload asks first: No sends nothing; Yes sends the model file to UploadURL under the model's name and, on
-	''' the server's empty answer, says the data was sent.
+	''' the server's empty answer, says the data was sent. A server that asks for an account gets the settings' one.
 	''' </summary>
 	<Fact>
 	Public Sub UploadAsksThenSendsTheModelFile()
 		Dim model As Guid = NewModelWithFigures(_DataFacade, "Upload test", "CRADLETOGATE")
 		Dim listener As New HttpListener
 		listener.Prefixes.Add(System.Configuration.ConfigurationManager.AppSettings("UploadURL"))
+		listener.AuthenticationSchemes = AuthenticationSchemes.Basic
 		Try
 			listener.Start()
 			Dim summary As New SummaryGate
 			Dim received As New List(Of String)
 			Dim serve = Sub()
 				Dim context As HttpListenerContext = listener.GetContext()
+				Dim account As HttpListenerBasicIdentity = CType(context.User.Identity, HttpListenerBasicIdentity)
+				received.Add(account.Name & ":" & account.Password)
 				Using reader As New StreamReader(context.Request.InputStream, Encoding.UTF8)
 					received.Add(context.Request.HttpMethod & " " & context.Request.Url.AbsolutePath & " " & reader.ReadToEnd())
 				End Using
@@ -220,10 +223,11 @@ Public Class SummaryTests
 			serve.EndInvoke(server)
 			Assert.Equal(2, messages.Count)
 			Assert.Equal("Data Sent: Your data has been sent to our secure server.", messages(1))
-			Assert.Single(received)
-			Assert.StartsWith("POST /Upload_test.fps ", received(0))
-			Assert.Contains("Upload test", received(0))
-			Assert.Contains(model.ToString, received(0))
+			Assert.Equal(2, received.Count)
+			Assert.Equal("test-user:test-password", received(0))
+			Assert.StartsWith("POST /Upload_test.fps ", received(1))
+			Assert.Contains("Upload test", received(1))
+			Assert.Contains(model.ToString, received(1))
 		Finally
 			listener.Close()
 			_DataFacade.DeleteModel(model)
